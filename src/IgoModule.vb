@@ -2,12 +2,17 @@ Imports System.Net.Sockets
 
 Module IgoModule
     Public sock As Socket = Nothing
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-    Declare Function PlaySound Lib "winmm.dll" Alias "PlaySoundA" _
+    ' shell32.dll and winmm.dll are not to be had under Mono: both calls go to the stand-ins in stubs/.
+    Public Function ShellExecute(ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+        Return WindowsApi.ShellExecute(hwnd, lpOperation, lpFile, lpParameters, lpDirectory, nShowCmd)
+    End Function
+    Function PlaySound _
     (ByVal lpszName As String, _
     ByVal hModule As Integer, _
     ByVal dwFlags As Integer) _
     As Integer
+        Return WindowsApi.PlaySound(lpszName, hModule, dwFlags)
+    End Function
     'サウンドドライバに渡すパラメータの定義
     Const SND_SYNC As Short = &H0
     Const SND_ASYNC As Short = &H1

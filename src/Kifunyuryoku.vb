@@ -23,11 +23,11 @@ Friend Class Kifunyuryoku
             ' Each step is written as two hex digits for StoneX and two for StoneY. The largest
             ' StoneX, 57 + 19 + 76 = 152, still fits in two digits. Example: black at column 4,
             ' row 16 gives "0410".
-            WCHAR = Right(Hex(StoneX(i)), 2)
+            WCHAR = Strings.Right(Hex(StoneX(i)), 2)
             If Len(WCHAR) = 1 Then
                 WCHAR = "0" & WCHAR
             End If
-            BCHAR = Right(Hex(StoneY(i)), 2)
+            BCHAR = Strings.Right(Hex(StoneY(i)), 2)
             If Len(BCHAR) = 1 Then
                 BCHAR = "0" & BCHAR
             End If
@@ -363,7 +363,7 @@ Friend Class Kifunyuryoku
         Hunamef = ""
         FigtAf = ""
         FigtBf = ""
-        Kifuhyozi.Show()
+        GameRecordForm.Show()
         Me.Close()
     End Sub
     '訂正ボタン

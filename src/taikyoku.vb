@@ -32,7 +32,6 @@ Friend Class Taikyoku
 	Dim f5Op3Status As Boolean
 
     'ウェイブファイル再生（非同期再生で使用）
-    Public Declare Function PlaySound Lib "winmm.dll" Alias "PlaySoundA" (ByVal lpszName As String, ByVal hModule As Integer, ByVal dwFlags As Integer) As Integer
     Private Const SND_ASYNC As Short = &H1 '非同期 WAV再生
     Private Const SND_LOOP As Short = &H8
     Private Const SND_FILENAME As Integer = &H20000
