@@ -251,9 +251,9 @@ Friend Class Touroku
 		ElseIf KeyAscii = 13 Or KeyAscii = 9 Then
 			Hunamef = Mid(Text1.Text, 1, 7)
 			k = Len(Hunamef)
-			' A title shorter than 7 characters gets 8 - k spaces, so 4 characters become 8.
+			' A title shorter than 7 characters gets 7 - k spaces, so 4 characters become 7.
 			If k < 7 Then
-				For j = 0 To 7 - k
+				For j = 0 To 6 - k
 					Hunamef = Hunamef & " "
 				Next 
 			End If
@@ -279,7 +279,7 @@ Friend Class Touroku
 			FigtAf = Mid(Text2.Text, 1, 8)
 			k = Len(FigtAf)
 			If k < 8 Then
-				For j = 0 To 8 - k
+				For j = 0 To 7 - k
 					FigtAf = FigtAf & " "
 				Next 
 			End If
@@ -304,7 +304,7 @@ Friend Class Touroku
 			FigtBf = Mid(Text3.Text, 1, 8)
 			k = Len(FigtBf)
 			If k < 8 Then
-				For j = 0 To 8 - k
+				For j = 0 To 7 - k
 					FigtBf = FigtBf & " "
 				Next 
 			End If

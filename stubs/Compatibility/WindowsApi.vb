@@ -1,6 +1,6 @@
 ' Stand-in for the two Windows DLL functions that the program declares: ShellExecute (shell32.dll)
 ' and PlaySound (winmm.dll). Neither DLL is to be had under Mono; these do the same work with the
-' system's opener and System.Media.SoundPlayer, with the same parameters and return values.
+' system's opener (xdg-open) and System.Media.SoundPlayer, with the same parameters and return values.
 Imports System.Diagnostics
 Imports System.IO
 
@@ -16,7 +16,7 @@ Namespace WindowsApi
                 If Not File.Exists(target) Then Return 2
             End If
             Try
-                Process.Start(New ProcessStartInfo(target) With {.UseShellExecute = True})
+                Process.Start("xdg-open", """" & target & """")
                 Return 42
             Catch ex As Exception
                 Return 31

@@ -1,0 +1,93 @@
+Imports System.IO
+
+Public Class RecordTests
+    Private ReadOnly folder As String = Global.WebIgo30SW.My.MyProject.Application.Info.DirectoryPath
+
+    Public Sub New()
+        File.WriteAllText(Path.Combine(folder, "Kifuidx1"), "")
+        File.Delete(Path.Combine(folder, "Kifudata1"))
+    End Sub
+
+    <Fact>
+    Public Sub EnteredRecordIsRegisteredListedAndReplayed()
+        Dim main As New Igoclub()
+        main.Show()
+        main.Taikyoku.PerformClick()
+        OpenForm(Of Kifusentaku)().Command2.PerformClick()
+        Dim entry = OpenForm(Of Kifunyuryoku)()
+        ' Black surrounds the white stone at row 2, column 2 (index 20) and takes it.
+        For Each point In {1, 20, 19, 100, 21, 101, 39}
+            ClickOn(entry.Image1(point))
+        Next
+        Assert.Equal("1", entry.Text3.Text)
+        entry.Tourokubt.PerformClick()
+
+        Dim register = OpenForm(Of Touroku)()
+        TypeInto(register.Text1, "Test")
+        TypeInto(register.Text2, "Kuro")
+        TypeInto(register.Text3, "Shiro")
+        TypeInto(register.Text4, "黒の中押し勝ち")
+        register.Command1.PerformClick()
+        register.Command3.PerformClick()
+        OpenForm(Of Kifunyuryoku)().Close()
+
+        main.Taikyoku.PerformClick()
+        Dim chooser = OpenForm(Of Kifusentaku)()
+        Assert.Equal({"Test    Kuro    対 Shiro   "}, chooser.KifuList.Items.Cast(Of String)())
+        chooser.KifuList.SelectedIndex = 0
+        chooser.Command1.PerformClick()
+
+        Dim replay = OpenForm(Of GameRecordForm)()
+        For i = 1 To 8
+            replay.Command1.PerformClick()
+        Next
+        Assert.Equal(0, Ists(20))
+        Assert.Equal(17, Ists(39) And &HF1)
+        Assert.Equal("1", replay.Text3.Text)
+        Assert.Equal("Test", Hunamef.TrimEnd())
+        Assert.Matches("^7手 終了 +黒の中押し勝ち", replay.Label4.Text)
+        replay.Close()
+        main.Close()
+    End Sub
+
+    Private Function EnterAndReplay(ByVal kind As Button, ByVal points As IEnumerable(Of Integer)) As GameRecordForm
+        kind.FindForm().Show()
+        kind.PerformClick()
+        OpenForm(Of Kifusentaku)().Command2.PerformClick()
+        Dim entry = OpenForm(Of Kifunyuryoku)()
+        entry.Option1.Checked = True
+        For Each point In points
+            ClickOn(entry.Image1(point))
+        Next
+        entry.Saigen.PerformClick()
+        Return OpenForm(Of GameRecordForm)()
+    End Function
+
+    <Fact>
+    Public Sub JosekiQuizChecksEachClickAgainstTheNextMove()
+        Dim main As New Igoclub()
+        Dim replay = EnterAndReplay(main.Zyouseki, {60, 64})
+        replay.Command1.PerformClick()
+        Assert.Equal({"間違いです!!"}, MessagesOf(Sub() ClickOn(replay.Image1(65))))
+        Assert.Equal({"正解です!!"}, MessagesOf(Sub() ClickOn(replay.Image1(64))))
+        Assert.Matches("^2手 終了", replay.Label4.Text)
+        replay.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TerritoryIsCountedOnTheFinishedPosition()
+        Dim main As New Igoclub()
+        ' Black walls off column 9, white column 10: 8 x 19 points for black, 9 x 19 for white.
+        Dim walls = Enumerable.Range(0, 19).SelectMany(Function(row) {row * 19 + 8, row * 19 + 9})
+        Dim replay = EnterAndReplay(main.Taikyoku, walls)
+        For i = 0 To 38
+            replay.Command1.PerformClick()
+        Next
+        replay.Option2.Checked = True
+        replay.Command4.PerformClick()
+        Assert.Equal("白　19目勝ち", replay.Label4.Text)
+        replay.Close()
+        main.Close()
+    End Sub
+End Class
