@@ -24,7 +24,7 @@ Public Class GameServerClient
 
         Try
             Dim he As IPHostEntry = Nothing
-            he = Dns.GetHostEntry(svrName)
+            he = Dns.GetHostEntry(servername)
 
 
             ' Try to connect to each address.

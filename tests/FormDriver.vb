@@ -40,4 +40,18 @@ Module FormDriver
     Public Function OpenForm(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
+
+    Public Sub MouseUpOn(ByVal target As Control)
+        Raise(target, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+    End Sub
+
+    ''' <summary>Lets the forms' timers and replies run until condition holds.</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim deadline = DateTime.Now.AddSeconds(30)
+        While Not condition()
+            If DateTime.Now > deadline Then Throw New TimeoutException()
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
 End Module

@@ -1,0 +1,105 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Text
+
+''' <summary>Starts the match server stand-in on this machine's port 80 for the network tests.</summary>
+Public Class MatchServerFixture
+    Implements IDisposable
+    Private ReadOnly server As Process
+
+    Public Sub New()
+        server = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MatchServer.exe") & """") With {.UseShellExecute = False})
+        WaitFor(Function() Request("PO0:0:9") <> "")
+    End Sub
+
+    ''' <summary>What the other player's program sends: one request line, and the reply's body.</summary>
+    Public Shared Function Request(ByVal command As String) As String
+        Try
+            Using client As New TcpClient("localhost", 80)
+                Dim line = Encoding.GetEncoding("shift_jis").GetBytes("GET " & NetworkTests.ServerUrl & "?CMD=" & command & vbCrLf)
+                client.GetStream().Write(line, 0, line.Length)
+                Dim reply = New StreamReader(client.GetStream(), Encoding.GetEncoding("shift_jis")).ReadToEnd()
+                Return reply.Split({"<BODY>", "</BODY>"}, StringSplitOptions.None)(1)
+            End Using
+        Catch ex As SocketException
+            Return ""
+        End Try
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        server.Kill()
+    End Sub
+End Class
+
+Public Class NetworkTests
+    Implements IClassFixture(Of MatchServerFixture)
+    Public Const ServerUrl As String = "http://localhost/tiny_cgi/Igo/IgoMatch02.php"
+
+    Private Shared Function Register(ByVal name As String) As String
+        Return MatchServerFixture.Request("C10:" & name & ":初段").Split(":"c)(0).Substring(2)
+    End Function
+
+    <Fact>
+    Public Sub LobbyRegistersChoosesAndAgreesOnAHandicap()
+        G_STATUS = 0
+        Dim main As New Igoclub()
+        main.Show()
+        main.Taikyoku.PerformClick()
+        OpenForm(Of Kifusentaku)().Command4.PerformClick()
+        Dim lobby = OpenForm(Of EntryFm)()
+        lobby.txtSvrName.Text = ServerUrl
+        lobby.cmdConnect.PerformClick()
+        Dim bob = Register("Bob")
+        lobby.txtMyname.Text = "Alice"
+        lobby.Dcl_Talent.SelectedIndex = 7
+        lobby.Entry.PerformClick()
+        WaitFor(Function() lobby.lstComp.Items.Cast(Of String)().Contains(bob & " Bob 初段"))
+        lobby.lstComp.SelectedItem = bob & " Bob 初段"
+        Assert.Equal({"ハンディ条件決めてください"}, MessagesOf(Sub() MouseUpOn(lobby.FightPerson)))
+        Assert.Equal("Bob", lobby.txtYrname.Text)
+        Assert.Equal("C4" & myID & ":Alice 初段", MatchServerFixture.Request("PO" & bob & ":" & myID & ":2"))
+
+        lobby.Dcl_Handy.SelectedIndex = 1
+        lobby.Option6.Checked = True
+        lobby.cmdTxtSend.PerformClick()
+        Assert.Equal("C5" & myID & ":0*2*タイ", MatchServerFixture.Request("PO" & bob & ":" & myID & ":2"))
+        MatchServerFixture.Request("OK" & bob & ":" & myID & ":受入")
+        WaitFor(Function() lobby.cmdStart.Enabled)
+        Assert.Contains("R:対局条件了解", lobby.lstLog.Items.Cast(Of String)())
+        lobby.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MovesCrossTheServerBothWaysAndCaptureTheStones()
+        Dim alice = Register("Alice"), bob = Register("Bob")
+        MatchServerFixture.Request("C3" & alice & ":" & bob)
+        MatchServerFixture.Request("PO" & bob & ":" & alice & ":2")
+        URL = ServerUrl
+        svrName = "localhost"
+        myID = alice
+        hisID = bob
+        G_STATUS = 2
+        G_HANDY = 0
+        G_HandyOp = 1
+        Dim board As New Taikyoku()
+        Assert.Equal({"開始してください"}, MessagesOf(Sub()
+                                                        board.Show()
+                                                        WaitFor(Function() board.Text4.Text = "先番開始してください。" AndAlso Not board.Timer1.Enabled)
+                                                    End Sub))
+        ' White (the other side) surrounds black's stone at column 2, row 2 (index 20) and takes it.
+        Dim received As New List(Of String)
+        For Each pair In {(20, "1501"), (100, "1402"), (101, "1602"), (102, "1503")}
+            ClickOn(board.Image1(pair.Item1))
+            received.Add(MatchServerFixture.Request("PO" & bob & ":" & alice & ":2"))
+            MatchServerFixture.Request("C0" & bob & ":" & alice & ":" & (received.Count * 2) & "*" & pair.Item2)
+            Dim index = (CInt("&H" & pair.Item2.Substring(2)) - 1) * 19 + (CInt("&H" & pair.Item2.Substring(0, 2)) - 20)
+            WaitFor(Function() Ists(index) <> 0)
+        Next
+        Assert.Equal("C0" & alice & ":1*0202", received(0))
+        Assert.Equal(0, Ists(20))
+        Assert.Equal("1", board.Text2.Text)
+        board.Close()
+    End Sub
+End Class
