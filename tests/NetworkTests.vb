@@ -72,6 +72,18 @@ Public Class NetworkTests
     End Sub
 
     <Fact>
+    Public Sub LobbyRefusesAnEmptyNameASpacedNameAndNoChoice()
+        Dim lobby As New EntryFm()
+        lobby.Show()
+        Assert.Equal({"名前を入力して下さい。"}, MessagesOf(Sub() ClickOn(lobby.Entry)))
+        lobby.txtMyname.Text = "A B"
+        lobby.Dcl_Talent.SelectedIndex = 3
+        Assert.Equal({"名前のスペースを取って下さい"}, MessagesOf(Sub() ClickOn(lobby.Entry)))
+        Assert.Equal({"対戦相手を選択して下さい。"}, MessagesOf(Sub() MouseUpOn(lobby.FightPerson)))
+        lobby.Close()
+    End Sub
+
+    <Fact>
     Public Sub MovesCrossTheServerBothWaysAndCaptureTheStones()
         Dim alice = Register("Alice"), bob = Register("Bob")
         MatchServerFixture.Request("C3" & alice & ":" & bob)
