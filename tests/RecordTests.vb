@@ -11,14 +11,8 @@ Public Class RecordTests
     <Fact>
     Public Sub EnteredRecordIsRegisteredListedAndReplayed()
         Dim main As New Igoclub()
-        main.Show()
-        main.Taikyoku.PerformClick()
-        OpenForm(Of Kifusentaku)().Command2.PerformClick()
-        Dim entry = OpenForm(Of Kifunyuryoku)()
         ' Black surrounds the white stone at row 2, column 2 (index 20) and takes it.
-        For Each point In {1, 20, 19, 100, 21, 101, 39}
-            ClickOn(entry.Image1(point))
-        Next
+        Dim entry = Enter(main.Taikyoku, {1, 20, 19, 100, 21, 101, 39})
         Assert.Equal("1", entry.Text3.Text)
         entry.Tourokubt.PerformClick()
 
@@ -50,7 +44,8 @@ Public Class RecordTests
         main.Close()
     End Sub
 
-    Private Function EnterAndReplay(ByVal kind As Button, ByVal points As IEnumerable(Of Integer)) As GameRecordForm
+    ''' <summary>Opens record entry from the main window's kind button and places stones alternately.</summary>
+    Private Function Enter(ByVal kind As Button, ByVal points As IEnumerable(Of Integer)) As Kifunyuryoku
         kind.FindForm().Show()
         kind.PerformClick()
         OpenForm(Of Kifusentaku)().Command2.PerformClick()
@@ -59,7 +54,11 @@ Public Class RecordTests
         For Each point In points
             ClickOn(entry.Image1(point))
         Next
-        entry.Saigen.PerformClick()
+        Return entry
+    End Function
+
+    Private Function EnterAndReplay(ByVal kind As Button, ByVal points As IEnumerable(Of Integer)) As GameRecordForm
+        Enter(kind, points).Saigen.PerformClick()
         Return OpenForm(Of GameRecordForm)()
     End Function
 
