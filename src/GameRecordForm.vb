@@ -540,7 +540,7 @@ Friend Class GameRecordForm
 			' DoDragDrop blocks until the drop, so IndexP still names the source when DragDrop
 			' runs.
 			IndexP = Index
-			Image1(Index).DoDragDrop(Image1(Index).Image, DragDropEffects.Move)
+			Image1(Index).DoDragDrop(New DataObject(DataFormats.Bitmap, Image1(Index).Image), DragDropEffects.Move)
 		End If
 	End Sub
 	

@@ -38,7 +38,8 @@ Friend Class Touroku
 		Else
 			KifNo = CShort(KifuList.SelectedIndex)
 			KifuList.Items.Insert((KifNo), (Kifutitle))
-			KifuNo(KifNo) = CStr(KifuList.Items.Count + 1)
+			System.Array.Copy(KifuNo, KifNo, KifuNo, KifNo + 1, KifuList.Items.Count - 1 - KifNo)
+			KifuNo(KifNo) = CStr(KifuList.Items.Count)
 			KifuNum = CShort(KifuNo(KifNo))
 		End If
 		' Add and replace are locked after one use, so only one entry is staged before OK writes
@@ -56,8 +57,8 @@ Friend Class Touroku
 			KifNo = 0
 		Else
 			KifNo = CShort(KifuList.SelectedIndex)
-			KifuNum = CShort(KifuNo(KifNo))
 		End If
+		KifuNum = CShort(KifuNo(KifNo))
 		KifuList.Items.RemoveAt((KifNo))
 		KifuList.Items.Insert((KifNo), (Kifutitle))
 		Command1.Enabled = False

@@ -999,7 +999,7 @@ Friend Class Taikyoku
 		
         If Option3.Checked = True And Ists(index) <> 0 Then
             IndexP = index
-            Image1(index).DoDragDrop(Image1(index).Image, System.Windows.Forms.DragDropEffects.Move)
+            Image1(index).DoDragDrop(New System.Windows.Forms.DataObject(System.Windows.Forms.DataFormats.Bitmap, Image1(index).Image), System.Windows.Forms.DragDropEffects.Move)
             st = MoveStep 'この着手の手番でデータを埋める
 
             If Ists(index) <> 0 Then

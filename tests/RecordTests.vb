@@ -44,6 +44,38 @@ Public Class RecordTests
         main.Close()
     End Sub
 
+    <Fact>
+    Public Sub AddedAndReplacedRecordsKeepTheirPlacesAndMoves()
+        Dim main As New Igoclub()
+        ' Each record is one black stone at its own point; the second is added before the first,
+        ' the third replaces the top entry with nothing selected.
+        For Each record In {(Title:="First", Point:=0, Selected:=-1, Add:=True),
+                            (Title:="Second", Point:=1, Selected:=0, Add:=True),
+                            (Title:="Third", Point:=2, Selected:=-1, Add:=False)}
+            Enter(main.Taikyoku, {record.Point}).Tourokubt.PerformClick()
+            Dim register = OpenForm(Of Touroku)()
+            TypeInto(register.Text1, record.Title)
+            register.KifuList.SelectedIndex = record.Selected
+            If record.Add Then register.Command1.PerformClick() Else register.Command2.PerformClick()
+            register.Command3.PerformClick()
+            OpenForm(Of Kifunyuryoku)().Close()
+        Next
+
+        For Each listed In {(Index:=0, Title:="Third", Point:=2), (Index:=1, Title:="First", Point:=0)}
+            main.Taikyoku.PerformClick()
+            Dim chooser = OpenForm(Of Kifusentaku)()
+            Assert.Equal(2, chooser.KifuList.Items.Count)
+            Assert.StartsWith(listed.Title & " ", CStr(chooser.KifuList.Items(listed.Index)))
+            chooser.KifuList.SelectedIndex = listed.Index
+            chooser.Command1.PerformClick()
+            Dim replay = OpenForm(Of GameRecordForm)()
+            replay.Command1.PerformClick()
+            Assert.Equal(listed.Point, Enumerable.Range(0, 3).Single(Function(p) (Ists(p) And &HF1) = 17))
+            replay.Close()
+        Next
+        main.Close()
+    End Sub
+
     ''' <summary>Opens record entry from the main window's kind button and places stones alternately.</summary>
     Private Function Enter(ByVal kind As Button, ByVal points As IEnumerable(Of Integer)) As Kifunyuryoku
         kind.FindForm().Show()
