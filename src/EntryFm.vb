@@ -561,6 +561,7 @@ ErrorHandler:
 		READY = False
 		AcceptOK = False
 		CHNGE1 = False
+		G_STATUS = 0
 		'' * Common Module Variable 	 *********************
 		MyStart = False
 		HisStart = False

@@ -77,7 +77,7 @@ Friend Class Taikyoku
             Image1(Index).Image = gimage(Index)
             Image1(Index).SizeMode = Windows.Forms.PictureBoxSizeMode.CenterImage
             StoneY(MoveStep) = Index \ 19 + 1
-            If Ists(Index) = 19 Then StoneX(MoveStep) = CShort(Index Mod 19 + 1 + 57) Else StoneX(MoveStep) = CShort(Index Mod 19 + 1 + 38)
+            If Ists(Index) = 18 Or Ists(Index) = 20 Then StoneX(MoveStep) = CShort(Index Mod 19 + 1 + 57) Else StoneX(MoveStep) = CShort(Index Mod 19 + 1 + 38)
             MoveStep = CShort(MoveStep + 1)
 
             If (Ists(Index) = 18 Or Ists(Index) = 20) And (f5Status = False Or f5Op2Status = True) Then
@@ -1121,6 +1121,7 @@ Friend Class Taikyoku
                     Timer2.Enabled = True
                     cmdReg.Enabled = True
                     cmdReturn.Enabled = True
+                    Smax = MoveStep
                 End If
             End If
         End If
@@ -1144,6 +1145,7 @@ Friend Class Taikyoku
         Timer2.Enabled = True
         cmdReg.Enabled = True
         cmdReturn.Enabled = True
+        Smax = MoveStep
 
     End Sub
 
@@ -1278,6 +1280,7 @@ Friend Class Taikyoku
             cmdDecEnd.Enabled = False
             cmdReg.Enabled = True
             cmdReturn.Enabled = True
+            Smax = MoveStep
         End If
 
     End Sub

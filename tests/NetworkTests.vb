@@ -42,7 +42,8 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub LobbyRegistersChoosesAndAgreesOnAHandicap()
-        G_STATUS = 0
+        ' As a finished game leaves it.
+        G_STATUS = 3
         Dim main As New Igoclub()
         main.Show()
         main.Taikyoku.PerformClick()
@@ -84,7 +85,7 @@ Public Class NetworkTests
     End Sub
 
     <Fact>
-    Public Sub MovesCrossTheServerBothWaysAndCaptureTheStones()
+    Public Sub MovesCrossTheServerCaptureBothWaysAndAFoulIsRegistered()
         Dim alice = Register("Alice"), bob = Register("Bob")
         MatchServerFixture.Request("C3" & alice & ":" & bob)
         MatchServerFixture.Request("PO" & bob & ":" & alice & ":2")
@@ -100,18 +101,35 @@ Public Class NetworkTests
                                                         board.Show()
                                                         WaitFor(Function() board.Text4.Text = "先番開始してください。" AndAlso Not board.Timer1.Enabled)
                                                     End Sub))
-        ' White (the other side) surrounds black's stone at column 2, row 2 (index 20) and takes it.
         Dim received As New List(Of String)
+        Dim play = Sub(point As Integer, reply As String)
+                       ClickOn(board.Image1(point))
+                       received.Add(MatchServerFixture.Request("PO" & bob & ":" & alice & ":2"))
+                       MatchServerFixture.Request("C0" & bob & ":" & alice & ":" & (received.Count * 2) & "*" & reply)
+                       Dim index = (CInt("&H" & reply.Substring(2)) - 1) * 19 + (CInt("&H" & reply.Substring(0, 2)) - 20)
+                       WaitFor(Function() Ists(index) <> 0)
+                   End Sub
+        ' White (the other side) surrounds black's stone at column 2, row 2 (index 20) and takes it.
         For Each pair In {(20, "1501"), (100, "1402"), (101, "1602"), (102, "1503")}
-            ClickOn(board.Image1(pair.Item1))
-            received.Add(MatchServerFixture.Request("PO" & bob & ":" & alice & ":2"))
-            MatchServerFixture.Request("C0" & bob & ":" & alice & ":" & (received.Count * 2) & "*" & pair.Item2)
-            Dim index = (CInt("&H" & pair.Item2.Substring(2)) - 1) * 19 + (CInt("&H" & pair.Item2.Substring(0, 2)) - 20)
-            WaitFor(Function() Ists(index) <> 0)
+            play(pair.Item1, pair.Item2)
         Next
         Assert.Equal("C0" & alice & ":1*0202", received(0))
         Assert.Equal(0, Ists(20))
         Assert.Equal("1", board.Text2.Text)
-        board.Close()
+
+        ' Black surrounds white's stone at index 21 and takes it, then plays into the corner white closed.
+        For Each pair In {(2, "2612"), (22, "2513"), (40, "2310"), (20, "220F")}
+            play(pair.Item1, pair.Item2)
+        Next
+        Assert.Equal(0, Ists(21))
+        Assert.Equal("1", board.Text3.Text)
+        Assert.Equal({"禁じ手です。負け"}, MessagesOf(Sub() ClickOn(board.Image1(360))))
+        File.WriteAllText(Path.Combine(Global.WebIgo30SW.My.MyProject.Application.Info.DirectoryPath, "Kifuidx4"), "")
+        MouseUpOn(board.cmdReg)
+        OpenForm(Of Touroku)().Close()
+        ' 16 moves, 2 captures and the foul, then FFFF. It ends with black's retake at 20, white's
+        ' stone from 21 in the white band (3 + 57), white's last move and black's stone in the corner.
+        Assert.Equal(19 * 4 + 4, KifuRec.Length)
+        Assert.EndsWith("02023C02220F1313FFFF", KifuRec)
     End Sub
 End Class
