@@ -105,16 +105,16 @@ Friend Class GoBoard
             For j = 0 To nc - 1
                 grp = gs(indn(j))._groupId
                 mi = 0
-                ' Stops at the first earlier entry in another group, or at j itself.
-                While grp = gs(indn(mi))._groupId
+                ' Stops at the first entry in the same group, which is j itself when none before is.
+                While grp <> gs(indn(mi))._groupId
                     If mi = j Then Exit While
                     mi = mi + 1
                 End While
 
                 ' An enemy group touching the new stone on several sides loses only one liberty,
-                ' yet torareCheck subtracts one per side. This adds one back when entry j and
-                ' every entry before it share a group.
-                If j >= 1 And grp = gs(indn(mi))._groupId And grp <> 0 Then
+                ' yet torareCheck subtracts one per side. This adds one back when an earlier entry
+                ' is in the same group as entry j.
+                If mi < j And grp <> 0 Then
                     rengrp(grp, 0) += 1
 
                 End If
@@ -160,13 +160,13 @@ Friend Class GoBoard
 
                 For d = 1 To tor1_i - 1
                     For j = 0 To d - 1
-                        If tore(d) = tore(j) Then Exit For
+                        If tory(d) = tory(j) Then Exit For
                     Next j
 
                     If j = d Then
                         rengrp(0, 0) += tore(d)
                         rengrp(0, 1) += 1
-                        rengrp(0, d + 2) = tore(d)
+                        rengrp(0, d + 2) = tory(d)
                     End If
                 Next d
             End If
@@ -392,14 +392,14 @@ Friend Class GoBoard
                     grp = gs(indn(j))._groupId
 
                     pass = 0
-                    While grp = gs(indn(pass))._groupId
+                    While grp <> gs(indn(pass))._groupId
                         If pass = j Then Exit While
                         pass = pass + 1
                     End While
 
                     ' Mirrors the correction in Adds. hazusu adds one liberty per side, so one is
-                    ' taken back when entry j and every entry before it share a group.
-                    If j >= 1 And grp = gs(indn(pass))._groupId And grp <> 0 Then
+                    ' taken back when an earlier entry is in the same group as entry j.
+                    If pass < j And grp <> 0 Then
                         rengrp(grp, 0) -= 1
                     End If
                 Next j
@@ -418,23 +418,24 @@ Friend Class GoBoard
                 For j = 0 To mc - 1
                     grp = gs(indm(j))._groupId
                     pass = 0
-                    While grp = gs(indm(pass))._groupId
+                    While grp <> gs(indm(pass))._groupId
                         If pass = j Then Exit While
                         pass = pass + 1
                     End While
 
-                    If j >= 1 And grp = gs(indm(pass))._groupId And grp <> 0 Then
+                    If pass < j And grp <> 0 Then
                         rengrp(grp, 0) -= 1
                     End If
                 Next j
             End If
+            rengrp(gs(Gets)._groupId, 0) = rengrp((gs(Gets)._groupId), 0) - kyu
             For j = 0 To mc - 1
-                rengrp(gs(Gets)._groupId, 0) = rengrp((gs(Gets)._groupId), 0) - kyu
                 hazusu(indm(j), dirm(j))
             Next j
         End If
 
-        If rengrp(gs(Gets)._groupId, 1) = 2 Then
+        ' A group left with one stone is no group: that stone becomes a lone stone again.
+        If gs(Gets)._groupId <> 0 And rengrp(gs(Gets)._groupId, 1) = 1 Then
             gs(rengrp(gs(Gets)._groupId, 2))._groupId = 0
         End If
 
@@ -799,14 +800,18 @@ Friend Class GoBoard
 
         If grp = 0 Then
 
+            ' A row whose stone count is 0 is free again: its group was taken, removed or joined.
+            Do While rengrp(CNT, 1) > 0
+                CNT = CNT Mod 200 + 1
+            Loop
             gs(IDXDASH)._groupId = CNT
 
             rengrp(CNT, 0) = fre1 + fre2
             rengrp(CNT, 1) = 1
             rengrp(CNT, 2) = IDXDASH
             rentsuika = CNT
-            ' CNT only grows, so rengrp rows allow ids 1 to 200 per board.
-            CNT = CNT + 1
+            ' Ids go round the rengrp rows 1 to 200.
+            CNT = CNT Mod 200 + 1
 
         Else
             rengrp(grp, 0) = rengrp(grp, 0) + fre2 - 1

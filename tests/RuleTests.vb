@@ -72,6 +72,63 @@ Public Class GoBoardTests
         Assert.Empty(fouls)
         Assert.Empty(taken)
     End Sub
+
+    <Fact>
+    Public Sub OneMoveTakesTwoGroupsOfTheSameSizeWhole()
+        ' A white pair elsewhere holds the first group id, so the pairs at 2-21 and 41-42 get ids 2 and 3.
+        Play(1, 300, 301, 2, 21, 41, 42)
+        Play(0, 1, 3, 20, 22, 23, 43, 60, 61)
+        Assert.Empty(taken)
+        Play(0, 40)
+        Assert.Equal({2S, 21S, 41S, 42S}, taken.OrderBy(Function(p) p))
+    End Sub
+
+    <Fact>
+    Public Sub StoneBesideAGroupOnTwoSidesTakesOneLibertyAndGivesItBack()
+        ' White 21-22-41 keeps the liberties 40 and 60; a lone white stone at 39 is the first neighbor of 40.
+        Play(1, 21, 22, 41, 39)
+        Play(0, 20, 2, 3, 23, 42)
+        Play(0, 40)
+        Assert.Empty(taken)
+        board.Gets(40, 1)
+        Play(0, 60)
+        Assert.Empty(taken)
+        Play(0, 40)
+        Assert.Equal({21S, 22S, 41S}, taken.OrderBy(Function(p) p))
+    End Sub
+
+    <Fact>
+    Public Sub UndoingAStoneLeavesTheRestOfItsGroupWithItsLiberties()
+        ' The undone end of a three-stone line leaves a group of two, which one white stone does not take.
+        Play(0, 0, 1, 2)
+        board.Gets(2, 1)
+        Play(1, 19)
+        Assert.Empty(taken)
+        Play(1, 20, 2)
+        Assert.Equal({0S, 1S}, taken.OrderBy(Function(p) p))
+
+        ' The undone stone between 39 and 41 had two empty sides: the two stones keep 7 liberties.
+        Dim other As New GoBoardTests()
+        other.Play(0, 39, 41, 40)
+        other.board.Gets(40, 1)
+        other.Play(1, 38, 20, 22, 42, 60)
+        Assert.Empty(other.taken)
+    End Sub
+
+    <Fact>
+    Public Sub TakingAndCorrectingOverAndOverKeepsFindingGroups()
+        ' White takes the black pair in the corner, and the correction puts it back, 250 times.
+        Play(0, 0, 1)
+        Play(1, 19, 20)
+        For i = 1 To 250
+            Play(1, 2)
+            Assert.Equal(2 * i, taken.Count)
+            board.Adds(0, 0, 1)
+            board.Adds(1, 0, 1)
+            board.Gets(2, 1)
+        Next
+        Assert.Empty(fouls)
+    End Sub
 End Class
 
 Public Class TerritoryCalculatorTests
