@@ -527,9 +527,11 @@ ErrorHandler:
 	Private Sub FightPerson_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles FightPerson.MouseUp
 		Dim t As String
 		Dim k As Short
-		t = VB6.GetItemString(lstComp, lstComp.SelectedIndex)
+		If lstComp.SelectedIndex >= 0 Then t = VB6.GetItemString(lstComp, lstComp.SelectedIndex)
 		If lstComp.SelectedIndex < 0 Or t = "" Then
 			MsgBox("対戦相手を選択して下さい。")
+			' Polling goes on as it did before the button was pressed.
+			polTimer.Enabled = FightPerson.Enabled
 			Exit Sub
 		End If
 		polTimer.Enabled = False

@@ -35,9 +35,19 @@ Public Class GameServerClient
                 ' The first address that accepts the connection is kept, and Connected is
                 ' raised before returning.
                 e = New Socket(ep.AddressFamily, SocketType.Stream, ProtocolType.Tcp)
-                ' Connect the socket to the server.
-                e.Connect(ep)
+                ' Connect the socket to the server. A refusal moves on to the next address; the last
+                ' address's failure is reported below.
+                Try
+                    e.Connect(ep)
+                Catch er As SocketException When address IsNot he.AddressList(he.AddressList.Length - 1)
+                    e.Close()
+                    Continue For
+                End Try
                 If e.Connected Then
+                    ' The previous request's connection is closed before it is replaced.
+                    If sock IsNot Nothing Then
+                        sock.Close()
+                    End If
                     sock = e
                     RemoteHost = servername
                     svrName = RemoteHost
@@ -48,8 +58,8 @@ Public Class GameServerClient
             Next
         Catch er As SocketException
             ' Inform the user that a socket exception has occurred.
-            If sock IsNot Nothing Then
-                sock.Close()
+            If e IsNot Nothing Then
+                e.Close()
             End If
             ' Connection failures are reported only through Err and are never thrown to the
             ' caller.
@@ -63,7 +73,8 @@ Public Class GameServerClient
 
         If sock IsNot Nothing Then
             sock.Close()
-
+            ' SendData after this reports "socket Error" instead of using the closed socket.
+            sock = Nothing
         End If
 
     End Sub

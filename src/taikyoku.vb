@@ -197,7 +197,7 @@ Friend Class Taikyoku
             End If
         End If
         If f5Status = True Then
-			Text4.Text = "打石 X:" & StoneX(MoveStep) Mod 19 & "  Y:" & StoneY(MoveStep) Mod 19 & vbCrLf & "あなたの手番です。"
+			Text4.Text = "打石 X:" & (StoneX(MoveStep) - 1) Mod 19 + 1 & "  Y:" & StoneY(MoveStep) & vbCrLf & "あなたの手番です。"
 			Teban = True
 			MoveStep = CShort(MoveStep + 1)
             Dim result As Long
@@ -274,7 +274,7 @@ Friend Class Taikyoku
 				Xt = StoneX(MoveStep - 1)
 				Yt = StoneY(MoveStep - 1)
 				Call Transmitt(MoveStep, Xt, Yt)
-				Text4.Text = "打石 X:" & StoneX(MoveStep - 1) Mod 19 & "  Y:" & StoneY(MoveStep - 1) Mod 19 & vbCrLf & "相手の手番です。"
+				Text4.Text = "打石 X:" & (StoneX(MoveStep - 1) - 1) Mod 19 + 1 & "  Y:" & StoneY(MoveStep - 1) & vbCrLf & "相手の手番です。"
 				Teban = False
 				'リモートの時はタイム停止
 				If TimeMode1 = True Or TimeMode2 = True Then
@@ -1307,8 +1307,11 @@ Friend Class Taikyoku
         strBuf = Mid(strBuf, ip + 6)
         If ip > 0 Then
             ip = InStr(strBuf, "</BODY>")
-            strBuf = VB.Left(strBuf, ip - 1)
-            Call Datarecieve(strBuf)
+            ' A reply cut before </BODY> is dropped, as the lobby does.
+            If ip > 0 Then
+                strBuf = VB.Left(strBuf, ip - 1)
+                Call Datarecieve(strBuf)
+            End If
         End If
 
     End Sub
@@ -1326,7 +1329,7 @@ Friend Class Taikyoku
             Else
                 Text4.Text = "白　" & -mgt & "目勝ち"
                 List1.SelectedIndex = 6
-                Text6.Text = CStr(mgt)
+                Text6.Text = CStr(-mgt)
             End If
         Else
             mgt = CShort(count + CShort(Text2.Text) - CShort(Text3.Text))
@@ -1337,7 +1340,7 @@ Friend Class Taikyoku
             Else
                 Text4.Text = "黒　" & -mgt & "目勝ち"
                 List1.SelectedIndex = 5
-                Text6.Text = CStr(1 - mgt)
+                Text6.Text = CStr(-mgt)
             End If
         End If
 

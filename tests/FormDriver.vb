@@ -41,7 +41,13 @@ Module FormDriver
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
-    Public Sub MouseUpOn(ByVal target As Control)
+    Public Sub DoubleClickOn(ByVal target As Control)
+        Raise(target, "OnDoubleClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Presses and releases the mouse button on target, for handlers of MouseDown and MouseUp.</summary>
+    Public Sub PressAndReleaseOn(ByVal target As Control)
+        Raise(target, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Raise(target, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
     End Sub
 

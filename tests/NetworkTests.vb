@@ -1,5 +1,6 @@
 Imports System.Diagnostics
 Imports System.IO
+Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
 
@@ -56,8 +57,12 @@ Public Class NetworkTests
         lobby.Dcl_Talent.SelectedIndex = 7
         lobby.Entry.PerformClick()
         WaitFor(Function() lobby.lstComp.Items.Cast(Of String)().Contains(bob & " Bob 初段"))
+        ' Releasing the button with no player chosen asks for one and leaves the polling running.
+        lobby.lstComp.SelectedIndex = -1
+        Assert.Equal({"対戦相手を選択して下さい。"}, MessagesOf(Sub() PressAndReleaseOn(lobby.FightPerson)))
+        Assert.True(lobby.polTimer.Enabled)
         lobby.lstComp.SelectedItem = bob & " Bob 初段"
-        Assert.Equal({"ハンディ条件決めてください"}, MessagesOf(Sub() MouseUpOn(lobby.FightPerson)))
+        Assert.Equal({"ハンディ条件決めてください"}, MessagesOf(Sub() PressAndReleaseOn(lobby.FightPerson)))
         Assert.Equal("Bob", lobby.txtYrname.Text)
         Assert.Equal("C4" & myID & ":Alice 初段", MatchServerFixture.Request("PO" & bob & ":" & myID & ":2"))
 
@@ -80,8 +85,40 @@ Public Class NetworkTests
         lobby.txtMyname.Text = "A B"
         lobby.Dcl_Talent.SelectedIndex = 3
         Assert.Equal({"名前のスペースを取って下さい"}, MessagesOf(Sub() ClickOn(lobby.Entry)))
-        Assert.Equal({"対戦相手を選択して下さい。"}, MessagesOf(Sub() MouseUpOn(lobby.FightPerson)))
+        Assert.Equal({"対戦相手を選択して下さい。"}, MessagesOf(Sub() PressAndReleaseOn(lobby.FightPerson)))
         lobby.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BoardDropsAReplyThatArrivesInTwoParts()
+        ' A server on another loopback address that sends its reply in two parts.
+        Dim listener As New TcpListener(IPAddress.Parse("127.0.0.2"), 80)
+        listener.Start()
+        Dim serving = Threading.Tasks.Task.Run(
+            Sub()
+                Using peer = listener.AcceptTcpClient()
+                    Dim line = New StreamReader(peer.GetStream(), Encoding.GetEncoding("shift_jis")).ReadLine()
+                    For Each part In {"<HTML><BODY>OK2:", "了解</BODY></HTML>"}
+                        Dim bytes = Encoding.GetEncoding("shift_jis").GetBytes(part)
+                        peer.GetStream().Write(bytes, 0, bytes.Length)
+                        Threading.Thread.Sleep(500)
+                    Next
+                End Using
+            End Sub)
+        URL = "http://127.0.0.2/tiny_cgi/Igo/IgoMatch02.php"
+        svrName = "127.0.0.2"
+        G_HANDY = 0
+        G_HandyOp = 1
+        Dim board As New Taikyoku()
+        MessagesOf(Sub()
+                       board.Show()
+                       WaitFor(Function() Not board.Timer1.Enabled)
+                   End Sub)
+        ClickOn(board.Image1(0))
+        serving.Wait()
+        listener.Stop()
+        Assert.Equal(19, Ists(0))
+        board.Close()
     End Sub
 
     <Fact>
@@ -125,7 +162,7 @@ Public Class NetworkTests
         Assert.Equal("1", board.Text3.Text)
         Assert.Equal({"禁じ手です。負け"}, MessagesOf(Sub() ClickOn(board.Image1(360))))
         File.WriteAllText(Path.Combine(Global.WebIgo30SW.My.MyProject.Application.Info.DirectoryPath, "Kifuidx4"), "")
-        MouseUpOn(board.cmdReg)
+        PressAndReleaseOn(board.cmdReg)
         OpenForm(Of Touroku)().Close()
         ' 16 moves, 2 captures and the foul, then FFFF. It ends with black's retake at 20, white's
         ' stone from 21 in the white band (3 + 57), white's last move and black's stone in the corner.
