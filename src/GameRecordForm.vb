@@ -11,7 +11,7 @@ Friend Class GameRecordForm
 	Dim IndexP As Short
 	''' <summary>
 	''' Index and image kind (4 or 5) of the point showing the latest-move image. Both are needed to
-	''' revert it on the next move.
+	''' revert it on the next move; kind 0 after a step back, when there is nothing to revert.
 	''' </summary>
 	Dim preIndex As Short 'CurPos
 	Dim preImage As Short 'CurPos
@@ -83,7 +83,7 @@ Friend Class GameRecordForm
                 preImage = 5
                 preIndex = ((StoneY(MoveStep) - 1) * 19) + newXpos - 1
             End If
-            IshHyouzi(StoneX(MoveStep) Mod 19, StoneY(MoveStep) Mod 19)
+            IshHyouzi(newXpos, StoneY(MoveStep))
             MoveStep = MoveStep + 1
             ' Entries above 38 belong to the move just placed. They are applied in the same click
             ' until the next entry of 38 or less, and MoveCount stays unchanged.
@@ -140,6 +140,35 @@ Friend Class GameRecordForm
 		End If
 		If MoveStep > 1 Then
 			MoveStep = MoveStep - 1
+			' A clearing entry belongs to the move before it. Each one is walked back over and its
+			' stone restored: above 57 Image3 and Text3, the others Image2 and Text2, which mirrors
+			' the forward counts. The move itself is taken off after them.
+			If StoneX(MoveStep) > 38 And StoneX(MoveStep) < 77 Then
+				While StoneX(MoveStep) > 38
+					newXpos = (StoneX(MoveStep) - 1) Mod 19 + 1
+					If StoneX(MoveStep) > 57 Then
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Image = Image3.Image
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).SizeMode = PictureBoxSizeMode.StretchImage
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Height = 18
+						
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Width = 17
+						
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Visible = True
+						
+						Ists((StoneY(MoveStep) - 1) * 19 + newXpos - 1) = 18
+						Text3.Text = CStr(Val(Text3.Text) - 1)
+					Else
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Image = Image2.Image
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).SizeMode = PictureBoxSizeMode.StretchImage
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Height = 18
+						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Visible = True
+						
+						Ists((StoneY(MoveStep) - 1) * 19 + newXpos - 1) = 17
+						Text2.Text = CStr(Val(Text2.Text) - 1)
+					End If
+					MoveStep = MoveStep - 1
+				End While
+			End If
 			newXpos = (StoneX(MoveStep) - 1) Mod 19 + 1
 			If StoneX(MoveStep) < 39 Then
 				MoveCount = MoveCount - 1
@@ -151,41 +180,15 @@ Friend Class GameRecordForm
 			Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Height = 17
 			Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Width = 16
 			Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Visible = True
-			
-			' This runs only when the entry before is a clearing entry. It walks back over the
-			' following entries and restores each stone. Above 57 restores Image3 and Text3, the
-			' others Image2 and Text2, which mirrors the forward counts.
-			If StoneX(MoveStep - 1) > 38 And StoneX(MoveStep - 1) < 77 Then
-				While StoneX(MoveStep - 1) > 38
-					MoveStep = MoveStep - 1
-					newXpos = (StoneX(MoveStep) - 1) Mod 19 + 1
-					If StoneX(MoveStep) > 57 Then
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Image = Image3.Image
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).SizeMode = PictureBoxSizeMode.StretchImage
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Height = 18
-						
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Width = 17
-						
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Visible = True
-						
-						Text3.Text = CStr(Val(Text3.Text) - 1)
-					Else
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Image = Image2.Image
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).SizeMode = PictureBoxSizeMode.StretchImage
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Height = 18
-						Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Visible = True
-						
-						Text2.Text = CStr(Val(Text2.Text) - 1)
-					End If
-					
-				End While
-			End If
+			Ists((StoneY(MoveStep) - 1) * 19 + newXpos - 1) = 0
+			' The move after this one no longer turns a latest-move image back.
+			preImage = 0
 			' OnPaint ignores its argument and draws through CreateGraphics, so Nothing is
 			' accepted here.
 			OnPaint(Nothing)
 		End If
 		
-		IshHyouzi(StoneX(MoveStep - 1) Mod 19, StoneY(MoveStep - 1) Mod 19)
+		IshHyouzi((StoneX(MoveStep - 1) - 1) Mod 19 + 1, StoneY(MoveStep - 1))
 		
 	End Sub
 	
@@ -420,9 +423,7 @@ Friend Class GameRecordForm
                     Image1(Index).Visible = True
                     Text2.Text = CStr(Val(Text2.Text) - 1)
                     Ishifl = True
-                End If
-
-                If Label7.BorderStyle = BorderStyle.Fixed3D Then
+                ElseIf Label7.BorderStyle = BorderStyle.Fixed3D Then
                     Image1(Index).Image = Image3.Image
                     Ists(Index) = 18
                     Image1(Index).SizeMode = PictureBoxSizeMode.StretchImage
@@ -456,7 +457,7 @@ Friend Class GameRecordForm
                             Image1(Index).SizeMode = PictureBoxSizeMode.StretchImage
                             Image1(Index).Visible = True
 
-                        Case Else
+                        Case 18, 20
                             Image1(Index).Image = Image7.Image
                             Ists(Index) = 22
                             Image1(Index).SizeMode = PictureBoxSizeMode.StretchImage

@@ -288,7 +288,7 @@ Friend Class Kifunyuryoku
 
             Image1.Item(Index).SizeMode = PictureBoxSizeMode.CenterImage
             StoneY(MoveStep) = Index \ 19 + 1
-            If Ists(Index) = 18 Then
+            If Ists(Index) = 18 Or Ists(Index) = 20 Then
                 ' Capture records sit above 38. A removed white stone becomes column + 57 (58–76)
                 ' and a removed black stone column + 38 (39–57), each as its own step after the
                 ' move that caused it.
@@ -313,9 +313,8 @@ Friend Class Kifunyuryoku
 
     Private Sub Modori_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Modori.Click
         Dim msgR As Short
-        ' MoveCount only grows in alternating mode, so entries made in the other modes leave
-        ' without this prompt.
-        If MoveCount > 1 Then
+        ' MoveStep grows with every entered step in every mode.
+        If MoveStep > 1 Then
             msgR = MsgBox("入力譜面データは消去されます。よろしいですか。", MsgBoxStyle.OkCancel, "確認")
             ' 2 is the Cancel result.
             If msgR = 2 Then Exit Sub
@@ -359,6 +358,8 @@ Friend Class Kifunyuryoku
     Private Sub Saigen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Saigen.Click
         'プログラム形式に適した棋譜変換
         SaveData()
+        ' As when a record is read from file, the slot after the last step ends the replay.
+        StoneX(MoveStep) = 0
 
         Hunamef = ""
         FigtAf = ""
@@ -371,8 +372,10 @@ Friend Class Kifunyuryoku
         Dim PX, PXo, Ul, val1, val2 As Short
         If MoveStep > 1 Then
             '取石の場合
-            If StoneX(MoveStep - 1) Mod 76 > 38 Then
-                While StoneX(MoveStep - 1) Mod 76 > 38
+            ' (StoneX - 1) Mod 76 + 1 drops the single-colour 76 and keeps 76 itself, a white
+            ' stone taken at column 19.
+            If (StoneX(MoveStep - 1) - 1) Mod 76 + 1 > 38 Then
+                While (StoneX(MoveStep - 1) - 1) Mod 76 + 1 > 38
                     StoneX(MoveStep) = 0
                     StoneY(MoveStep) = 0
                     MoveStep = MoveStep - 1
@@ -380,7 +383,7 @@ Friend Class Kifunyuryoku
                     ' column from any record. Example: 134 (captured white, column 1,
                     ' single-colour mode) gives 133 Mod 19 + 1 = 1.
                     PX = (StoneX(MoveStep) - 1) Mod 19 + 1
-                    If StoneX(MoveStep) Mod 76 > 57 Then
+                    If (StoneX(MoveStep) - 1) Mod 76 + 1 > 57 Then
                         '白石に戻すコード（定石）
                         Image1.Item((StoneY(MoveStep) - 1) * 19 + PX - 1).Image = Image3.Image
                         Ists((StoneY(MoveStep) - 1) * 19 + PX - 1) = 18
@@ -393,7 +396,7 @@ Friend Class Kifunyuryoku
                         toriC.Adds((StoneY(MoveStep) - 1) * 19 + PX - 1, 0, 1)
                         Text2.Text = CStr(CDbl(Text2.Text) - 1)
                     End If
-                    StoneX(MoveStep) = StoneX(MoveStep) Mod 76 - 38
+                    StoneX(MoveStep) = (StoneX(MoveStep) - 1) Mod 76 + 1 - 38
                 End While
 
                 MoveStep = MoveStep - 1

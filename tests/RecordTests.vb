@@ -95,6 +95,71 @@ Public Class RecordTests
     End Function
 
     <Fact>
+    Public Sub CorrectionsPutTakenStonesBackAndRemovalsCountTheirColour()
+        Dim main As New Igoclub()
+        ' Black takes white's stone at column 19, row 2 (index 37); 訂正 puts it back and takes 56 off.
+        Dim entry = Enter(main.Taikyoku, {18, 37, 36, 100, 56})
+        Assert.Equal("1", entry.Text3.Text)
+        entry.Teisei.PerformClick()
+        Assert.Equal({18, 0}, {Ists(37), Ists(56)})
+        Assert.Equal("0", entry.Text3.Text)
+        ' Black plays, then white's newest stone is taken off by a double click: a white prisoner.
+        ClickOn(entry.Image1(200))
+        ClickOn(entry.Image1(201))
+        DoubleClickOn(entry.Image1(201))
+        Assert.Equal({"0", "1"}, {entry.Text2.Text, entry.Text3.Text})
+        entry.Close()
+
+        ' Stones entered in black-only mode are not thrown away without the question.
+        entry = Enter(main.Taikyoku, {})
+        entry.Option2.Checked = True
+        ClickOn(entry.Image1(0))
+        Assert.Equal({"入力譜面データは消去されます。よろしいですか。"}, MessagesOf(Sub() entry.Modori.PerformClick()))
+        entry.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SteppingBackPutsTheTakenStoneBackAndForwardRedrawsOnlyTheMove()
+        Dim main As New Igoclub()
+        Dim replay = EnterAndReplay(main.Taikyoku, {1, 20, 19, 100, 21, 101, 39})
+        For i = 1 To 7
+            replay.Command1.PerformClick()
+        Next
+        replay.Command2.PerformClick()
+        Assert.Equal({18, 0}, {Ists(20), Ists(39)})
+        Assert.Equal("0", replay.Text3.Text)
+        ' Back over white's 101 as well, then forward again: only 101 comes back.
+        replay.Command2.PerformClick()
+        replay.Command1.PerformClick()
+        Assert.Equal({0, 20}, {Ists(39), Ists(101)})
+        replay.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PrisonersFillOnePointAndDeadMarksStay()
+        Dim main As New Igoclub()
+        ' Black takes white's 20, then white takes black's 340: one prisoner of each colour.
+        Dim replay = EnterAndReplay(main.Taikyoku, {1, 20, 19, 100, 21, 101, 39, 321, 340, 339, 200, 341, 201, 359})
+        For i = 0 To 14
+            replay.Command1.PerformClick()
+        Next
+        replay.Option2.Checked = True
+        ClickOn(replay.Label6)
+        ClickOn(replay.Label7)
+        ClickOn(replay.Image1(180))
+        Assert.Equal(17, Ists(180))
+        Assert.Equal({"0", "1"}, {replay.Text2.Text, replay.Text3.Text})
+        ' Black's stone at 1 marked dead stays a dead black stone when clicked again.
+        ClickOn(replay.Image1(1))
+        ClickOn(replay.Image1(1))
+        Assert.Equal(21, Ists(1))
+        replay.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
     Public Sub JosekiQuizChecksEachClickAgainstTheNextMove()
         Dim main As New Igoclub()
         Dim replay = EnterAndReplay(main.Zyouseki, {60, 64})
