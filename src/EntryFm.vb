@@ -464,7 +464,7 @@ ErrorHandler:
 			STRBB = "http://go-match.example/tiny_cgi/Igo/Igoyoyaku_c.php"
 			STRAA = ""
 			' Only offered while not connected.
-			Result = IgoModule.ShellExecute(Me.Handle.ToInt32, ron, STRBB, vbNullChar, STRAA, 0)
+			Result = IgoModule.ShellExecute(Me.Handle.ToInt32, ron, STRBB, vbNullChar, STRAA, 1)
 		End If
 	End Sub
 	
@@ -759,7 +759,7 @@ ErrorHandler:
 
 		' The relative file name is resolved against the Help folder passed as the working
 		' directory.
-		Dim result As Integer = IgoModule.ShellExecute(Me.Handle.ToInt32, strOperation, strHelpFileName, vbNullChar, strWorkingDirectory, 0)
+		Dim result As Integer = IgoModule.ShellExecute(Me.Handle.ToInt32, strOperation, strHelpFileName, vbNullChar, strWorkingDirectory, 1)
 
 	End Sub
 

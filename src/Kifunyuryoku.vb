@@ -181,7 +181,7 @@ Friend Class Kifunyuryoku
         Dim opstr As String = "Open"
         Dim Pfile As String = "Indexpage.htm"
         Dim Dpath As String = My.Application.Info.DirectoryPath & "\Help"
-        Dim Ret As Integer = ShellExecute(Me.Handle.ToInt32(), opstr, Pfile, vbNullChar, Dpath, 0)
+        Dim Ret As Integer = ShellExecute(Me.Handle.ToInt32(), opstr, Pfile, vbNullChar, Dpath, 1)
 
     End Sub
 

@@ -154,7 +154,7 @@ Friend Class Kifusentaku
 		lpOperation = "Open"
 		lpFile = "Indexpage.htm"
 		lpDirectory = My.Application.Info.DirectoryPath & "\Help"
-		nShowCmd = 0
+		nShowCmd = 1
 		SHK = ShellExecute(Handle.ToInt32, lpOperation, lpFile, vbNullChar, lpDirectory, nShowCmd)
 	End Sub
 	

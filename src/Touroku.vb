@@ -230,7 +230,7 @@ Friend Class Touroku
 		FN1 = "Open"
 		FN2 = "Indexpage.htm"
 		FN = My.Application.Info.DirectoryPath & "\Help"
-		Msg = ShellExecute(Me.Handle.ToInt32, FN1, FN2, vbNullChar, FN, 0)
+		Msg = ShellExecute(Me.Handle.ToInt32, FN1, FN2, vbNullChar, FN, 1)
 	End Sub
 	
 	Private Sub Kifulist_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles KifuList.SelectedIndexChanged

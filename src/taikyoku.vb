@@ -839,7 +839,7 @@ Friend Class Taikyoku
         strFile = "Indexpage.htm"
         strPath = My.Application.Info.DirectoryPath & "\Help"
 
-        lngReturn = ShellExecute(Me.Handle.ToInt32, strCmd, strFile, vbNullChar, strPath, 0)
+        lngReturn = ShellExecute(Me.Handle.ToInt32, strCmd, strFile, vbNullChar, strPath, 1)
 
     End Sub
 
