@@ -34,7 +34,7 @@ Module IgoModule
     Public StoneX(500), StoneY(500) As Short
     Public Ists(361) As Byte
 
-    Public Function DateToInt(ByRef sdate As Object) As Short
+    Public Function DateToInt(ByRef sdate As Object) As Integer
         Dim t As String
         Dim Slen As Short
         Dim YY, MM, DD As String
@@ -49,8 +49,7 @@ Module IgoModule
         t = Mid(t, Slen + 1)
         DD = Left(t, 2)
         ' Day count treats every year as 365 days and every month as 30, so "24/05/10" gives
-        ' 24*365 + 5*30 + 10 = 8920. Years from about 89 can exceed Short and raise an
-        ' OverflowException.
+        ' 24*365 + 5*30 + 10 = 8920, and "99/12/31" gives 36526.
         DateToInt = CShort(YY) * 365 + CShort(MM) * 30 + CShort(DD)  '単純変換
     End Function
     Public Sub keyCall()

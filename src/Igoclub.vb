@@ -120,15 +120,18 @@ Friend Class Igoclub
 
            regkey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\" & appid1, False)
            If Not regkey Is Nothing Then
+               regkey.Close()
                Echeckreturn = Echeckreturn + 10
            Else
                regkey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\" & appid2, False)
                If Not regkey Is Nothing Then
+                   regkey.Close()
                    Echeckreturn = Echeckreturn + 20
                Else
                    'ESTARTアプリ本体がインストールされているときは、Echeck値を３０加算する
                    regkey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\" & "GMO INSIGHT\" & appid3, False)
                    If Not regkey Is Nothing Then
+                       regkey.Close()
                        Echeckreturn = Echeckreturn + 30
                    Else
                        Debug.Print(CStr(Echeckreturn))
