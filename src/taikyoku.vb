@@ -197,7 +197,7 @@ Friend Class Taikyoku
             End If
         End If
         If f5Status = True Then
-			Text4.Text = "打石 X:" & (StoneX(MoveStep) - 1) Mod 19 + 1 & "  Y:" & StoneY(MoveStep) & vbCrLf & "あなたの手番です。"
+			Text4.Text = "打石 X:" & Xs1 & "  Y:" & StoneY(MoveStep) & vbCrLf & "あなたの手番です。"
 			Teban = True
 			MoveStep = CShort(MoveStep + 1)
             Dim result As Long
@@ -274,7 +274,7 @@ Friend Class Taikyoku
 				Xt = StoneX(MoveStep - 1)
 				Yt = StoneY(MoveStep - 1)
 				Call Transmitt(MoveStep, Xt, Yt)
-				Text4.Text = "打石 X:" & (StoneX(MoveStep - 1) - 1) Mod 19 + 1 & "  Y:" & StoneY(MoveStep - 1) & vbCrLf & "相手の手番です。"
+				Text4.Text = "打石 X:" & (Xt - 1) Mod 19 + 1 & "  Y:" & Yt & vbCrLf & "相手の手番です。"
 				Teban = False
 				'リモートの時はタイム停止
 				If TimeMode1 = True Or TimeMode2 = True Then
