@@ -8,7 +8,7 @@ Friend Class GoBoard
         ''' marks sides blocked by edge or stone: 1 right, 2 left, 4 lower, 8 upper. Four minus the
         ''' set low bits gives the free sides.
         ''' </summary>
-        Dim sbyte_Renamed As Byte
+        Dim statusByte As Byte
     End Structure
     '配列の宣言/初期化
     Private gs(362) As GStatus
@@ -70,7 +70,7 @@ Friend Class GoBoard
         Dim n1, tor1, tor1_i, i, j, d As Short
         Dim tory(4) As Short, tore(4) As Short
         Dim mh, mp As Short
-        Dim mi, grp_backup, id, IDXDASH As Short
+        Dim mi, grp_backup, id As Short
         Dim snum As Boolean
         Dim sig As Byte
         Dim calc As Integer
@@ -80,16 +80,16 @@ Friend Class GoBoard
         snum = False
         flag_db = False
         i = Index
-        gs(i).sbyte_Renamed = gs(i).sbyte_Renamed Or &H80S
+        gs(i).statusByte = gs(i).statusByte Or &H80S
 
-        If col = 1 Then gs(i).sbyte_Renamed = gs(i).sbyte_Renamed Or &H40S
+        If col = 1 Then gs(i).statusByte = gs(i).statusByte Or &H40S
 
         surround(i)
 
         ''''''''''''''''''''
         '' 隣接石の探索  ''
         ''''''''''''''''''''
-        preserch((i), kmax, col, 1)
+        preserch(i, kmax, col, 1)
 
         ''''''''''''''''''''
         '' 取戦  ''
@@ -180,10 +180,10 @@ Friend Class GoBoard
 
         ' Example: a stone at corner 0 next to a stone at 1 gets 8 and 2 from the corner and 1
         ' from that neighbor, so fg = 4 - 3 = 1, the side toward 19.
-        If (gs(i).sbyte_Renamed And &H8) = &H8 Then fg -= 1
-        If (gs(i).sbyte_Renamed And &H4) = &H4 Then fg -= 1
-        If (gs(i).sbyte_Renamed And &H2) = &H2 Then fg -= 1
-        If (gs(i).sbyte_Renamed And &H1) = &H1 Then fg -= 1
+        If (gs(i).statusByte And &H8) = &H8 Then fg -= 1
+        If (gs(i).statusByte And &H4) = &H4 Then fg -= 1
+        If (gs(i).statusByte And &H2) = &H2 Then fg -= 1
+        If (gs(i).statusByte And &H1) = &H1 Then fg -= 1
 
         If mc > 0 Then
             If mc = 1 Then
@@ -251,20 +251,18 @@ Friend Class GoBoard
                 surround(grp_backup)
 
                 For mp = 0 To kmax
-                    sig = gs(wind(mp)).sbyte_Renamed And &H80S
-
-                    IDXDASH = wind(mp)
+                    sig = gs(wind(mp)).statusByte And &H80S
 
                     If sig = 0 Then
                         id = 0
 
-                        While IDXDASH <> fredeg(id)
+                        While wind(mp) <> fredeg(id)
                             If id = frenCount Then Exit While
                             id = id + 1
                         End While
 
                         If id = frenCount Then
-                            fredeg(id) = IDXDASH
+                            fredeg(id) = wind(mp)
                             frenCount = frenCount + 1
                             freng = freng + 1
                         End If
@@ -363,7 +361,7 @@ Friend Class GoBoard
 
         ' col stays 0 unless the color bit is set, so the neighbor search sorts by the removed
         ' stone's color.
-        sig_bit = gs(Gets).sbyte_Renamed
+        sig_bit = gs(Gets).statusByte
         flag_bit = sig_bit And &H40S
 
         If flag_bit = &H40S Then
@@ -372,12 +370,12 @@ Friend Class GoBoard
 
         surround(Gets)
         ' Utsu = 0 leaves all side bits untouched. hazusu below clears them.
-        preserch((Gets), kmax, col, 0)
+        preserch(Gets, kmax, col, 0)
 
         ' kyu counts the empty sides of the removed point.
         kyu = 0
         For i = 0 To kmax
-            If (gs(wind(i)).sbyte_Renamed And &H80S) = 0 Then
+            If (gs(wind(i)).statusByte And &H80S) = 0 Then
                 kyu = kyu + 1
             End If
         Next i
@@ -440,10 +438,10 @@ Friend Class GoBoard
         End If
 
         ' The lookups above need the removed stone's groupId, so it is cleared last. Clearing
-        ' sbyte also drops the edge bits; Adds restores them through surround before counting free
-        ' sides.
+        ' statusByte also drops the edge bits; Adds restores them through surround before counting
+        ' free sides.
         gs(Gets)._groupId = 0
-        gs(Gets).sbyte_Renamed = 0
+        gs(Gets).statusByte = 0
     End Function
 
     ''' <summary>
@@ -452,14 +450,11 @@ Friend Class GoBoard
     ''' inside.
     ''' </summary>
     Private Sub surround(ByVal Index As Short)
-        Dim IDXDASH As Short
-
-        IDXDASH = Index
-        If IDXDASH = 0 Then
+        If Index = 0 Then
             '*左上隅
-            gs(IDXDASH).sbyte_Renamed = gs(IDXDASH).sbyte_Renamed Or &HA
+            gs(Index).statusByte = gs(Index).statusByte Or &HA
 
-            cola(0) = gs(1).sbyte_Renamed And &H40 '*IDX_1
+            cola(0) = gs(1).statusByte And &H40 '*IDX_1
             wind(0) = 1
             aind0(0) = 1
             aind1(0) = 20
@@ -468,7 +463,7 @@ Friend Class GoBoard
             ' its left, hence 2.
             wdir(0) = 2
 
-            cola(1) = gs(19).sbyte_Renamed And &H40 '*IDX_19
+            cola(1) = gs(19).statusByte And &H40 '*IDX_19
             wind(1) = 19
             aind0(1) = 19 : aind1(1) = 20 : aind2(1) = 38
             wdir(1) = 8
@@ -477,39 +472,39 @@ Friend Class GoBoard
             aind0(2) = 20 : aind1(2) = 1 : aind2(2) = 19
             amax2 = 0
 
-        ElseIf IDXDASH > 0 And IDXDASH < 18 Then
+        ElseIf Index > 0 And Index < 18 Then
             '*上辺
-            gs(IDXDASH).sbyte_Renamed = gs(IDXDASH).sbyte_Renamed Or &H8
+            gs(Index).statusByte = gs(Index).statusByte Or &H8
 
-            cola(0) = gs(IDXDASH - 1).sbyte_Renamed And &H40 '*IDXDASH-1
-            wind(0) = IDXDASH - 1
-            aind0(0) = IDXDASH - 1 : aind1(0) = IDXDASH + 18 : aind2(0) = IDXDASH - 2
+            cola(0) = gs(Index - 1).statusByte And &H40 '*Index-1
+            wind(0) = Index - 1
+            aind0(0) = Index - 1 : aind1(0) = Index + 18 : aind2(0) = Index - 2
             wdir(0) = 1
 
-            cola(1) = gs(IDXDASH + 19).sbyte_Renamed And &H40 '*IDXDASH+19
-            wind(1) = IDXDASH + 19
-            aind0(1) = IDXDASH + 19 : aind1(1) = IDXDASH + 18 : aind2(1) = IDXDASH + 38
-            aind0(2) = IDXDASH + 19 : aind1(2) = IDXDASH + 20 : aind2(2) = 361
+            cola(1) = gs(Index + 19).statusByte And &H40 '*Index+19
+            wind(1) = Index + 19
+            aind0(1) = Index + 19 : aind1(1) = Index + 18 : aind2(1) = Index + 38
+            aind0(2) = Index + 19 : aind1(2) = Index + 20 : aind2(2) = 361
             wdir(1) = 8
 
-            cola(2) = gs(IDXDASH + 1).sbyte_Renamed And &H40 '*IDXDASH+1
-            wind(2) = IDXDASH + 1
-            aind0(3) = IDXDASH + 1 : aind1(3) = IDXDASH + 20 : aind2(3) = IDXDASH + 2
+            cola(2) = gs(Index + 1).statusByte And &H40 '*Index+1
+            wind(2) = Index + 1
+            aind0(3) = Index + 1 : aind1(3) = Index + 20 : aind2(3) = Index + 2
             wdir(2) = 2
             kmax = 2
             amax1 = 3
-            aind0(4) = IDXDASH + 18 : aind1(4) = IDXDASH - 1 : aind2(4) = IDXDASH + 19
-            aind0(5) = IDXDASH + 20 : aind1(5) = IDXDASH + 1 : aind2(5) = IDXDASH + 19
+            aind0(4) = Index + 18 : aind1(4) = Index - 1 : aind2(4) = Index + 19
+            aind0(5) = Index + 20 : aind1(5) = Index + 1 : aind2(5) = Index + 19
             amax2 = 1
 
-        ElseIf IDXDASH = 18 Then
+        ElseIf Index = 18 Then
             '*右上隅
-            gs(IDXDASH).sbyte_Renamed = gs(IDXDASH).sbyte_Renamed Or &H9
+            gs(Index).statusByte = gs(Index).statusByte Or &H9
 
-            cola(0) = gs(17).sbyte_Renamed And &H40 '*IDX_17
+            cola(0) = gs(17).statusByte And &H40 '*IDX_17
             wind(0) = 17 : aind0(0) = 17 : aind1(0) = 36 : aind2(0) = 16
             wdir(0) = 1
-            cola(1) = gs(37).sbyte_Renamed And &H40 '*IDX_37
+            cola(1) = gs(37).statusByte And &H40 '*IDX_37
             wind(1) = 37
             wdir(1) = 8
             aind0(1) = 37 : aind1(1) = 36 : aind2(1) = 56
@@ -518,104 +513,104 @@ Friend Class GoBoard
             aind0(2) = 36 : aind1(2) = 17 : aind2(2) = 37
             amax2 = 0
 
-        ElseIf IDXDASH Mod 19 = 0 And IDXDASH <> 342 Then
+        ElseIf Index Mod 19 = 0 And Index <> 342 Then
             '*左辺
-            gs(IDXDASH).sbyte_Renamed = gs(IDXDASH).sbyte_Renamed Or &H2
+            gs(Index).statusByte = gs(Index).statusByte Or &H2
 
-            cola(0) = gs(IDXDASH - 19).sbyte_Renamed And &H40 '*IDXDASH-19
-            wind(0) = IDXDASH - 19
-            aind0(0) = IDXDASH - 19 : aind1(0) = IDXDASH - 18 : aind2(0) = IDXDASH - 38
+            cola(0) = gs(Index - 19).statusByte And &H40 '*Index-19
+            wind(0) = Index - 19
+            aind0(0) = Index - 19 : aind1(0) = Index - 18 : aind2(0) = Index - 38
             wdir(0) = 4
 
-            cola(1) = gs(IDXDASH + 1).sbyte_Renamed And &H40 '*IDXDASH+1
-            wind(1) = IDXDASH + 1
-            aind0(1) = IDXDASH + 1 : aind1(1) = IDXDASH - 18 : aind2(1) = IDXDASH + 2
-            aind0(2) = IDXDASH + 1 : aind1(2) = IDXDASH + 20 : aind2(2) = 361
+            cola(1) = gs(Index + 1).statusByte And &H40 '*Index+1
+            wind(1) = Index + 1
+            aind0(1) = Index + 1 : aind1(1) = Index - 18 : aind2(1) = Index + 2
+            aind0(2) = Index + 1 : aind1(2) = Index + 20 : aind2(2) = 361
             wdir(1) = 2
 
-            cola(2) = gs(IDXDASH + 19).sbyte_Renamed And &H40 '*IDXDASH+19
-            wind(2) = IDXDASH + 19
-            aind0(3) = IDXDASH + 19 : aind1(3) = IDXDASH + 20 : aind2(3) = IDXDASH + 38
+            cola(2) = gs(Index + 19).statusByte And &H40 '*Index+19
+            wind(2) = Index + 19
+            aind0(3) = Index + 19 : aind1(3) = Index + 20 : aind2(3) = Index + 38
             wdir(2) = 8
             kmax = 2
             amax1 = 3
-            aind0(4) = IDXDASH - 18 : aind1(4) = IDXDASH - 19 : aind2(4) = IDXDASH + 1
-            aind0(5) = IDXDASH + 20 : aind1(5) = IDXDASH + 19 : aind2(5) = IDXDASH + 1
+            aind0(4) = Index - 18 : aind1(4) = Index - 19 : aind2(4) = Index + 1
+            aind0(5) = Index + 20 : aind1(5) = Index + 19 : aind2(5) = Index + 1
             amax2 = 1
 
-        ElseIf IDXDASH Mod 19 = 18 And IDXDASH <> 360 Then
+        ElseIf Index Mod 19 = 18 And Index <> 360 Then
             '*右辺
-            gs(IDXDASH).sbyte_Renamed = gs(IDXDASH).sbyte_Renamed Or &H1
+            gs(Index).statusByte = gs(Index).statusByte Or &H1
 
-            cola(0) = gs(IDXDASH - 19).sbyte_Renamed And &H40 '*IDXDASH-19
-            wind(0) = IDXDASH - 19
-            aind0(0) = IDXDASH - 19 : aind1(0) = IDXDASH - 20 : aind2(0) = IDXDASH - 38
+            cola(0) = gs(Index - 19).statusByte And &H40 '*Index-19
+            wind(0) = Index - 19
+            aind0(0) = Index - 19 : aind1(0) = Index - 20 : aind2(0) = Index - 38
             wdir(0) = 4
 
-            cola(1) = gs(IDXDASH - 1).sbyte_Renamed And &H40 '*IDXDASH-1
-            wind(1) = IDXDASH - 1
-            aind0(1) = IDXDASH - 1 : aind1(1) = IDXDASH - 20 : aind2(1) = IDXDASH - 2
-            aind0(2) = IDXDASH - 1 : aind1(2) = IDXDASH + 18 : aind2(2) = 361
+            cola(1) = gs(Index - 1).statusByte And &H40 '*Index-1
+            wind(1) = Index - 1
+            aind0(1) = Index - 1 : aind1(1) = Index - 20 : aind2(1) = Index - 2
+            aind0(2) = Index - 1 : aind1(2) = Index + 18 : aind2(2) = 361
             wdir(1) = 1
 
-            cola(2) = gs(IDXDASH + 19).sbyte_Renamed And &H40 '*IDXDASH+19
-            wind(2) = IDXDASH + 19
-            aind0(3) = IDXDASH + 19 : aind1(3) = IDXDASH + 18 : aind2(3) = IDXDASH + 38
+            cola(2) = gs(Index + 19).statusByte And &H40 '*Index+19
+            wind(2) = Index + 19
+            aind0(3) = Index + 19 : aind1(3) = Index + 18 : aind2(3) = Index + 38
             wdir(2) = 8
             kmax = 2
             amax1 = 3
-            aind0(4) = IDXDASH - 18 : aind1(4) = IDXDASH - 19 : aind2(4) = IDXDASH - 1
-            aind0(5) = IDXDASH + 18 : aind1(5) = IDXDASH + 19 : aind2(5) = IDXDASH - 1
+            aind0(4) = Index - 18 : aind1(4) = Index - 19 : aind2(4) = Index - 1
+            aind0(5) = Index + 18 : aind1(5) = Index + 19 : aind2(5) = Index - 1
             amax2 = 1
 
-        ElseIf IDXDASH = 342 Then
+        ElseIf Index = 342 Then
             '*左下隅
-            gs(IDXDASH).sbyte_Renamed = gs(IDXDASH).sbyte_Renamed Or &H6
+            gs(Index).statusByte = gs(Index).statusByte Or &H6
 
-            cola(0) = gs(323).sbyte_Renamed And &H40 '*IDX_323
+            cola(0) = gs(323).statusByte And &H40 '*IDX_323
             wind(0) = 323 : aind0(0) = 323 : aind1(0) = 324 : aind2(0) = 304
             wdir(0) = 4
-            cola(1) = gs(IDXDASH + 1).sbyte_Renamed And &H40 '*IDX_343
-            wind(1) = IDXDASH + 1 : aind0(1) = 343 : aind1(1) = 324 : aind2(1) = 344
+            cola(1) = gs(Index + 1).statusByte And &H40 '*IDX_343
+            wind(1) = Index + 1 : aind0(1) = 343 : aind1(1) = 324 : aind2(1) = 344
             wdir(1) = 2
             kmax = 1
             amax1 = 1
             aind0(2) = 324 : aind1(2) = 323 : aind2(2) = 343
             amax2 = 0
 
-        ElseIf IDXDASH > 342 And IDXDASH < 360 Then
+        ElseIf Index > 342 And Index < 360 Then
             '*下辺
-            gs(IDXDASH).sbyte_Renamed = gs(IDXDASH).sbyte_Renamed Or &H4
-            cola(0) = gs(IDXDASH - 1).sbyte_Renamed And &H40 '*IDXDASH-1
-            wind(0) = IDXDASH - 1
-            aind0(0) = IDXDASH - 1 : aind1(0) = IDXDASH - 20 : aind2(0) = IDXDASH - 2
+            gs(Index).statusByte = gs(Index).statusByte Or &H4
+            cola(0) = gs(Index - 1).statusByte And &H40 '*Index-1
+            wind(0) = Index - 1
+            aind0(0) = Index - 1 : aind1(0) = Index - 20 : aind2(0) = Index - 2
             wdir(0) = 1
 
-            cola(1) = gs(IDXDASH - 19).sbyte_Renamed And &H40 '*IDXDASH-19
-            wind(1) = IDXDASH - 19
-            aind0(1) = IDXDASH - 19 : aind1(1) = IDXDASH - 20 : aind2(1) = IDXDASH - 38
+            cola(1) = gs(Index - 19).statusByte And &H40 '*Index-19
+            wind(1) = Index - 19
+            aind0(1) = Index - 19 : aind1(1) = Index - 20 : aind2(1) = Index - 38
 
-            aind0(2) = IDXDASH - 19 : aind1(2) = IDXDASH - 18 : aind2(2) = 361
+            aind0(2) = Index - 19 : aind1(2) = Index - 18 : aind2(2) = 361
             wdir(1) = 4
 
-            cola(2) = gs(IDXDASH + 1).sbyte_Renamed And &H40 '*IDXDASH+1
-            wind(2) = IDXDASH + 1
-            aind0(3) = IDXDASH + 1 : aind1(3) = IDXDASH - 18 : aind2(3) = IDXDASH + 2
+            cola(2) = gs(Index + 1).statusByte And &H40 '*Index+1
+            wind(2) = Index + 1
+            aind0(3) = Index + 1 : aind1(3) = Index - 18 : aind2(3) = Index + 2
             wdir(2) = 2
             kmax = 2
             amax1 = 3
-            aind0(4) = IDXDASH - 18 : aind1(4) = IDXDASH - 19 : aind2(4) = IDXDASH - 1
-            aind0(5) = IDXDASH - 20 : aind1(5) = IDXDASH - 19 : aind2(5) = IDXDASH + 1
+            aind0(4) = Index - 18 : aind1(4) = Index - 19 : aind2(4) = Index - 1
+            aind0(5) = Index - 20 : aind1(5) = Index - 19 : aind2(5) = Index + 1
             amax2 = 1
 
-        ElseIf IDXDASH = 360 Then
+        ElseIf Index = 360 Then
             '*右下隅
-            gs(IDXDASH).sbyte_Renamed = gs(IDXDASH).sbyte_Renamed Or &H5
-            cola(0) = gs(341).sbyte_Renamed And &H40 '*IDX_341
+            gs(Index).statusByte = gs(Index).statusByte Or &H5
+            cola(0) = gs(341).statusByte And &H40 '*IDX_341
             wind(0) = 341 : aind0(0) = 341 : aind1(0) = 340 : aind2(0) = 322
             wdir(0) = 4
-            cola(1) = gs(IDXDASH - 1).sbyte_Renamed And &H40 '*IDX_359
-            wind(1) = IDXDASH - 1 : aind0(1) = IDXDASH - 1 : aind1(1) = 340 : aind2(1) = 358
+            cola(1) = gs(Index - 1).statusByte And &H40 '*IDX_359
+            wind(1) = Index - 1 : aind0(1) = Index - 1 : aind1(1) = 340 : aind2(1) = 358
             wdir(1) = 1
             kmax = 1
             amax1 = 1
@@ -623,34 +618,34 @@ Friend Class GoBoard
             amax2 = 0
 
         Else
-            cola(0) = gs(IDXDASH - 1).sbyte_Renamed And &H40 '*IDXDASH-1
-            wind(0) = IDXDASH - 1
-            aind0(0) = IDXDASH - 1 : aind1(0) = IDXDASH - 20 : aind2(0) = IDXDASH - 2
-            aind0(1) = IDXDASH - 1 : aind1(1) = IDXDASH + 18 : aind2(1) = 361
+            cola(0) = gs(Index - 1).statusByte And &H40 '*Index-1
+            wind(0) = Index - 1
+            aind0(0) = Index - 1 : aind1(0) = Index - 20 : aind2(0) = Index - 2
+            aind0(1) = Index - 1 : aind1(1) = Index + 18 : aind2(1) = 361
             wdir(0) = 1
 
-            cola(1) = gs(IDXDASH - 19).sbyte_Renamed And &H40 '*IDXDASH-19
-            wind(1) = IDXDASH - 19
-            aind0(2) = IDXDASH - 19 : aind1(2) = IDXDASH - 20 : aind2(2) = IDXDASH - 38
-            aind0(3) = IDXDASH - 19 : aind1(3) = IDXDASH - 18 : aind2(3) = 361
+            cola(1) = gs(Index - 19).statusByte And &H40 '*Index-19
+            wind(1) = Index - 19
+            aind0(2) = Index - 19 : aind1(2) = Index - 20 : aind2(2) = Index - 38
+            aind0(3) = Index - 19 : aind1(3) = Index - 18 : aind2(3) = 361
             wdir(1) = 4
 
-            cola(2) = gs(IDXDASH + 1).sbyte_Renamed And &H40 '*IDXDASH+1
-            wind(2) = IDXDASH + 1
-            aind0(4) = IDXDASH + 1 : aind1(4) = IDXDASH - 18 : aind2(4) = IDXDASH + 2
-            aind0(5) = IDXDASH + 1 : aind1(5) = IDXDASH + 20 : aind2(5) = 361
+            cola(2) = gs(Index + 1).statusByte And &H40 '*Index+1
+            wind(2) = Index + 1
+            aind0(4) = Index + 1 : aind1(4) = Index - 18 : aind2(4) = Index + 2
+            aind0(5) = Index + 1 : aind1(5) = Index + 20 : aind2(5) = 361
             wdir(2) = 2
-            cola(3) = gs(IDXDASH + 19).sbyte_Renamed And &H40 '*IDXDASH+19
-            wind(3) = IDXDASH + 19
-            aind0(6) = IDXDASH + 19 : aind1(6) = IDXDASH + 18 : aind2(6) = IDXDASH + 38
-            aind0(7) = IDXDASH + 19 : aind1(7) = IDXDASH + 20 : aind2(7) = 361
+            cola(3) = gs(Index + 19).statusByte And &H40 '*Index+19
+            wind(3) = Index + 19
+            aind0(6) = Index + 19 : aind1(6) = Index + 18 : aind2(6) = Index + 38
+            aind0(7) = Index + 19 : aind1(7) = Index + 20 : aind2(7) = 361
             wdir(3) = 8
             kmax = 3
             amax1 = 7
-            aind0(8) = IDXDASH - 20 : aind1(8) = IDXDASH - 19 : aind2(8) = IDXDASH - 1
-            aind0(9) = IDXDASH - 18 : aind1(9) = IDXDASH - 19 : aind2(9) = IDXDASH + 1
-            aind0(10) = IDXDASH + 20 : aind1(10) = IDXDASH + 19 : aind2(10) = IDXDASH + 1
-            aind0(11) = IDXDASH + 18 : aind1(11) = IDXDASH + 19 : aind2(11) = IDXDASH - 1
+            aind0(8) = Index - 20 : aind1(8) = Index - 19 : aind2(8) = Index - 1
+            aind0(9) = Index - 18 : aind1(9) = Index - 19 : aind2(9) = Index + 1
+            aind0(10) = Index + 20 : aind1(10) = Index + 19 : aind2(10) = Index + 1
+            aind0(11) = Index + 18 : aind1(11) = Index + 19 : aind2(11) = Index - 1
             amax2 = 3
         End If
 
@@ -663,21 +658,18 @@ Friend Class GoBoard
     ''' </summary>
     Private Sub preserch(ByVal Index As Short, ByVal kmx As Short, ByRef col As Short, ByRef Utsu As Short)
         Dim i, j, k As Short
-        Dim IDXDASH As Short
 
         mc = 0
         nc = 0
 
-        IDXDASH = Index
         For k = 0 To kmx
             ' existence of the stone
-            If (gs(wind(k)).sbyte_Renamed And &H80S) = &H80S Then
+            If (gs(wind(k)).statusByte And &H80S) = &H80S Then
                 i = &H4
                 ' Capture effect
                 If Utsu = 1 Then
-                    ' Hex gives "1", "2", "4" or "8", which converts back to the same number, so
-                    ' this ORs in the neighbor's side that faces the new stone.
-                    gs(wind(k)).sbyte_Renamed = CType(gs(wind(k)).sbyte_Renamed, Long) Or Hex(wdir(k))
+                    ' ORs in the neighbor's side that faces the new stone.
+                    gs(wind(k)).statusByte = gs(wind(k)).statusByte Or wdir(k)
                     ' j is the new stone's own side facing this neighbor: 1 gives 2, 4 gives 8, 2
                     ' gives 1 and 8 gives 4.
                     If wdir(k) = 1 Then
@@ -697,12 +689,12 @@ Friend Class GoBoard
 
                     indm(mc) = wind(k)
                     dirm(mc) = wdir(k)
-                    gs(IDXDASH).sbyte_Renamed = CType(gs(IDXDASH).sbyte_Renamed, Long) Or Hex(j)
+                    gs(Index).statusByte = gs(Index).statusByte Or j
 
-                    If (gs(wind(k)).sbyte_Renamed And &H8) = &H8 Then i -= 1
-                    If (gs(wind(k)).sbyte_Renamed And &H4) = &H4 Then i -= 1
-                    If (gs(wind(k)).sbyte_Renamed And &H2) = &H2 Then i -= 1
-                    If (gs(wind(k)).sbyte_Renamed And &H1) = &H1 Then i -= 1
+                    If (gs(wind(k)).statusByte And &H8) = &H8 Then i -= 1
+                    If (gs(wind(k)).statusByte And &H4) = &H4 Then i -= 1
+                    If (gs(wind(k)).statusByte And &H2) = &H2 Then i -= 1
+                    If (gs(wind(k)).statusByte And &H1) = &H1 Then i -= 1
                     frm(mc) = i
                     mc += 1
 
@@ -711,12 +703,12 @@ Friend Class GoBoard
 
                     indn(nc) = wind(k)
                     dirn(nc) = wdir(k)
-                    gs(IDXDASH).sbyte_Renamed = CType(gs(IDXDASH).sbyte_Renamed, Long) Or Hex(j)
+                    gs(Index).statusByte = gs(Index).statusByte Or j
 
-                    If (gs(wind(k)).sbyte_Renamed And &H8) = &H8 Then i -= 1
-                    If (gs(wind(k)).sbyte_Renamed And &H4) = &H4 Then i -= 1
-                    If (gs(wind(k)).sbyte_Renamed And &H2) = &H2 Then i -= 1
-                    If (gs(wind(k)).sbyte_Renamed And &H1) = &H1 Then i -= 1
+                    If (gs(wind(k)).statusByte And &H8) = &H8 Then i -= 1
+                    If (gs(wind(k)).statusByte And &H4) = &H4 Then i -= 1
+                    If (gs(wind(k)).statusByte And &H2) = &H2 Then i -= 1
+                    If (gs(wind(k)).statusByte And &H1) = &H1 Then i -= 1
                     frn(nc) = i
                     nc += 1
                 End If
@@ -725,22 +717,17 @@ Friend Class GoBoard
     End Sub
 
     ''' <summary>
-    ''' Blocks side dir of the enemy stone at Index. A grouped stone costs its group one liberty.
+    ''' Blocks the given side of the enemy stone at Index. A grouped stone costs its group one liberty.
     ''' </summary>
-    Private Function torareCheck(ByRef Index As Short, ByRef dir_Renamed As Short) As Short
-        Dim hanyo As Byte
+    Private Function torareCheck(ByRef Index As Short, ByRef side As Short) As Short
         Dim grp As Short
         Dim grp_count As Short
-        Dim IDXDASH As Short
 
-        IDXDASH = Index
-        hanyo = (gs(IDXDASH).sbyte_Renamed)
-        hanyo = CType(hanyo, Long) Or Hex(dir_Renamed)
-        gs(IDXDASH).sbyte_Renamed = hanyo
-        grp = gs(IDXDASH)._groupId
+        gs(Index).statusByte = gs(Index).statusByte Or side
+        grp = gs(Index)._groupId
         If grp = 0 Then
-            If (hanyo And &HFS) = &HFS Then
-                Return (IDXDASH - 500)
+            If (gs(Index).statusByte And &HFS) = &HFS Then
+                Return (Index - 500)
             Else
                 Return -10
             End If
@@ -757,16 +744,16 @@ Friend Class GoBoard
 
     End Function
 
-    Private Sub Class_Initialize_Renamed()
-        Dim IDXDASH, grp As Short
+    Private Sub Class_Initialize()
+        Dim point, grp As Short
 
         ' Group id 0 means no group and row 0 is the removal list, so ids start at 1.
         CNT = 1
 
-        For IDXDASH = 0 To 361
-            gs(IDXDASH)._groupId = 0
-            gs(IDXDASH).sbyte_Renamed = 0
-        Next IDXDASH
+        For point = 0 To 361
+            gs(point)._groupId = 0
+            gs(point).statusByte = 0
+        Next point
 
         For grp = 0 To 199
             rengrp(grp, 0) = 0
@@ -779,24 +766,18 @@ Friend Class GoBoard
     Public Sub New()
         MyBase.New()
 
-        Class_Initialize_Renamed()
+        Class_Initialize()
     End Sub
 
     ''' <summary>
     ''' Gives a lone neighbor a new group with fre1 + fre2 liberties, or adds fre2 - 1 to an
     ''' existing group. Adds recounts liberties afterwards.
     ''' </summary>
-    Private Function rentsuika(ByVal Index As Short, ByVal dir_Renamed As Short, ByVal fre1 As Short, ByVal fre2 As Short) As Short
-        Dim hanyo As Byte
+    Private Function rentsuika(ByVal Index As Short, ByVal side As Short, ByVal fre1 As Short, ByVal fre2 As Short) As Short
         Dim grp As Short
-        Dim IDXDASH As Short
 
-        IDXDASH = Index
-        hanyo = (gs(IDXDASH).sbyte_Renamed)
-        hanyo = CType(hanyo, Long) Or Hex(dir_Renamed)
-        hanyo = hanyo Or (&H80S)
-        gs(IDXDASH).sbyte_Renamed = hanyo
-        grp = gs(IDXDASH)._groupId
+        gs(Index).statusByte = gs(Index).statusByte Or side Or &H80S
+        grp = gs(Index)._groupId
 
         If grp = 0 Then
 
@@ -804,11 +785,11 @@ Friend Class GoBoard
             Do While rengrp(CNT, 1) > 0
                 CNT = CNT Mod 200 + 1
             Loop
-            gs(IDXDASH)._groupId = CNT
+            gs(Index)._groupId = CNT
 
             rengrp(CNT, 0) = fre1 + fre2
             rengrp(CNT, 1) = 1
-            rengrp(CNT, 2) = IDXDASH
+            rengrp(CNT, 2) = Index
             rentsuika = CNT
             ' Ids go round the rengrp rows 1 to 200.
             CNT = CNT Mod 200 + 1
@@ -821,19 +802,13 @@ Friend Class GoBoard
     End Function
 
     ''' <summary>
-    ''' Unblocks side dir of the stone at Index and gives its group one liberty back.
+    ''' Unblocks the given side of the stone at Index and gives its group one liberty back.
     ''' </summary>
-    Private Sub hazusu(ByVal Index As Short, ByVal dir_Renamed As Short)
-        Dim hanyo1 As Byte
+    Private Sub hazusu(ByVal Index As Short, ByVal side As Short)
         Dim grp As Short
-        Dim IDXDASH As Short
 
-        IDXDASH = (Index)
-
-        hanyo1 = (gs(IDXDASH).sbyte_Renamed)
-        hanyo1 = CType(hanyo1, Long) And Not CLng(Hex(dir_Renamed))
-        gs(IDXDASH).sbyte_Renamed = hanyo1
-        grp = gs(IDXDASH)._groupId
+        gs(Index).statusByte = gs(Index).statusByte And Not side
+        grp = gs(Index)._groupId
 
         If grp <> 0 Then
             rengrp(grp, 0) += 1

@@ -10,7 +10,7 @@
         If Disposing Then
             Static fTerminateCalled As Boolean
             If Not fTerminateCalled Then
-                Form_Terminate_Renamed()
+                Form_Terminate()
                 fTerminateCalled = True
             End If
             If Not components Is Nothing Then

@@ -174,7 +174,7 @@ Friend Class Kifunyuryoku
         wBgbsh.Dispose()
     End Sub '盤面描画
 
-    Private Sub Form_Terminate_Renamed()
+    Private Sub Form_Terminate()
         toriC = Nothing
     End Sub
     Public Sub HDisp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HDisp.Click

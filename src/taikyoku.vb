@@ -758,7 +758,7 @@ Friend Class Taikyoku
 
     End Sub
 
-    Private Sub Form_Terminate_Renamed()
+    Private Sub Form_Terminate()
         toriC = Nothing
         giCalc = Nothing
         tcpsock = Nothing
