@@ -26,8 +26,8 @@ Friend Class TerritoryCalculator
            gicnt = 0
            kuro = 0
            siro = 0
-           Dim x1, x2, pcode As Short
-           Dim y1, y2, py2 As Short
+           Dim x1, code, pcode As Short
+           Dim y1, kind, pkind As Short
            For y1 = 0 To 18
 
                cntStatus = False
@@ -56,17 +56,17 @@ Friend Class TerritoryCalculator
                    If cntStatus = False Then
                        '石
                        If wallImage = 17 Or wallImage = 19 Then
-                           y2 = 221
-                           x2 = 220
+                           kind = 221
+                           code = 220
                        ElseIf wallImage = 18 Or wallImage = 20 Then
-                           y2 = 221
-                           x2 = 221
+                           kind = 221
+                           code = 221
                        ElseIf wallImage = 21 Then
-                           y2 = 222
-                           x2 = 220
+                           kind = 222
+                           code = 220
                        ElseIf wallImage = 22 Then
-                           y2 = 223
-                           x2 = 221
+                           kind = 223
+                           code = 221
                        End If
                        '地のカウント
                        If wallImage = 17 Or wallImage = 19 Then
@@ -83,17 +83,15 @@ Friend Class TerritoryCalculator
                            kuro = kuro + 1
                        End If
                        '２子攻めで石取り？
-                       If (((x2 = 221) And (pcode = 220) And (y2 < 222)) Or ((x2 = 220) And (pcode = 221) And (y2 < 222))) And (pregicnt <> 0) Then
-                           Dim ND_ As Short
-                           ND_ = Index - 1
-                           RaiseEvent dameExist(ND_, 0)
+                       If (((code = 221) And (pcode = 220) And (kind < 222)) Or ((code = 220) And (pcode = 221) And (kind < 222))) And (pregicnt <> 0) Then
+                           RaiseEvent dameExist(Index - 1, 0)
                            Exit Sub
                        End If
                        '石があったら取り込む
-                       If y2 < 222 Then
+                       If kind < 222 Then
                            prewallImage = wallImage
-                           pcode = x2
-                           py2 = y2
+                           pcode = code
+                           pkind = kind
                        End If
                    End If
                    '１列み終わったとき
@@ -102,26 +100,26 @@ Friend Class TerritoryCalculator
                        ' prewallImage.
                        If y1 = 18 And gicnt >= 19 Then
                            If prewallImage = 17 Or prewallImage = 19 Then
-                               py2 = 221
+                               pkind = 221
                                pcode = 220
                            ElseIf prewallImage = 18 Or prewallImage = 20 Then
-                               py2 = 221
+                               pkind = 221
                                pcode = 221
                            ElseIf prewallImage = 21 Then
-                               py2 = 222
+                               pkind = 222
                                pcode = 220
                            ElseIf prewallImage = 22 Then
-                               py2 = 223
+                               pkind = 223
                                pcode = 221
                            End If
                        End If
-                       ' Only a side with py2 = 221 takes the trailing run. Otherwise it stays in
+                       ' Only a side with pkind = 221 takes the trailing run. Otherwise it stays in
                        ' gicnt.
-                       If pcode = 220 And py2 = 221 Then
+                       If pcode = 220 And pkind = 221 Then
                            kuro = kuro + gicnt
                            gicnt = 0
                            pcode = 220
-                       ElseIf pcode = 221 And py2 = 221 Then
+                       ElseIf pcode = 221 And pkind = 221 Then
                            siro = siro + gicnt
                            gicnt = 0
                            pcode = 221
@@ -159,67 +157,65 @@ Friend Class TerritoryCalculator
                    pregicnt = gicnt
                    If cntStatus = False Then
                        If wallImage = 17 Or wallImage = 19 Then
-                           y2 = 221
-                           x2 = 220
+                           kind = 221
+                           code = 220
                        ElseIf wallImage = 18 Or wallImage = 20 Then
-                           y2 = 221
-                           x2 = 221
+                           kind = 221
+                           code = 221
                        ElseIf wallImage = 21 Then
-                           y2 = 222
-                           x2 = 220
+                           kind = 222
+                           code = 220
                        ElseIf wallImage = 22 Then
-                           y2 = 223
-                           x2 = 221
+                           kind = 223
+                           code = 221
                        End If
-                       If x2 = 220 And y2 = 221 Then
+                       If code = 220 And kind = 221 Then
                            kuro = kuro + gicnt
                            gicnt = 0
-                       ElseIf x2 = 220 And y2 = 222 Then
+                       ElseIf code = 220 And kind = 222 Then
                            kuro = kuro - 1
                            siro = siro + 1
-                       ElseIf x2 = 221 And y2 = 221 Then
+                       ElseIf code = 221 And kind = 221 Then
                            siro = siro + gicnt
                            gicnt = 0
-                       ElseIf x2 = 221 And y2 = 223 Then
+                       ElseIf code = 221 And kind = 223 Then
                            siro = siro - 1
                            kuro = kuro + 1
 
                        End If
-                       If (((x2 = 221) And (pcode = 220) And (y2 < 222)) Or ((x2 = 220) And (pcode = 221) And (y2 < 222))) And (pregicnt <> 0) Then
-                           Dim ND_ As Short
+                       If (((code = 221) And (pcode = 220) And (kind < 222)) Or ((code = 220) And (pcode = 221) And (kind < 222))) And (pregicnt <> 0) Then
                            ' In the column pass the previous point is one row up, 19 back, and
                            ' flag 1 marks this pass.
-                           ND_ = Index - 19
-                           RaiseEvent dameExist(ND_, 1)
+                           RaiseEvent dameExist(Index - 19, 1)
                            Exit Sub
                        End If
-                       If y2 < 222 Then
+                       If kind < 222 Then
                            prewallImage = wallImage
-                           pcode = x2
-                           py2 = y2
+                           pcode = code
+                           pkind = kind
                        End If
                    End If
                    If y1 = 18 And cntStatus = True Then
                        If x1 = 18 And gicnt >= 19 Then
                            If prewallImage = 17 Or prewallImage = 19 Then
-                               py2 = 221
+                               pkind = 221
                                pcode = 220
                            ElseIf prewallImage = 18 Or prewallImage = 20 Then
-                               py2 = 221
+                               pkind = 221
                                pcode = 221
                            ElseIf prewallImage = 21 Then
-                               py2 = 222
+                               pkind = 222
                                pcode = 220
                            ElseIf prewallImage = 22 Then
-                               py2 = 223
+                               pkind = 223
                                pcode = 221
                            End If
                        End If
-                       If pcode = 220 And py2 = 221 Then
+                       If pcode = 220 And pkind = 221 Then
                            kuro = kuro + gicnt
                            gicnt = 0
                            pcode = 220
-                       ElseIf pcode = 221 And py2 = 221 Then
+                       ElseIf pcode = 221 And pkind = 221 Then
                            siro = siro + gicnt
                            gicnt = 0
                            pcode = 221
@@ -231,19 +227,13 @@ Friend Class TerritoryCalculator
            ' calcReady(0, 5).
            If pkuro = kuro And psiro = siro Then
                If kuro > siro Then
-                   y1 = 0
-                   x1 = kuro - siro
-                   RaiseEvent calcReady(y1, x1)
+                   RaiseEvent calcReady(0, kuro - siro)
                Else
-                   y1 = 1
-                   x1 = siro - kuro
-                   RaiseEvent calcReady(y1, x1)
+                   RaiseEvent calcReady(1, siro - kuro)
                End If
            Else
                ' The two passes disagree, so the event carries 0 and 2 instead of a point index.
-               y1 = 0
-               x1 = 2
-               RaiseEvent dameExist(y1, x1)
+               RaiseEvent dameExist(0, 2)
            End If
        End Sub
 End Class
