@@ -305,7 +305,7 @@ Friend Class EntryFm
 
 			
 			' Every request opens a new connection on port 80 before sending. Replies come back
-			' through tcpsock_DataArrival1.
+			' through tcpsock_DataArrival.
 			tcpconnectAction(IgoModule.svrName, 80)
 			cmdConnect.Enabled = False
 			cmdSendAccept.Enabled = False
@@ -730,7 +730,7 @@ ErrorHandler:
 		cmdDisconnect.Enabled = True
 	End Sub
 	
-	Private Sub tcpsock_DataArrival1(ByVal bytesTotal As Integer) Handles tcpsock.DataArrival
+	Private Sub tcpsock_DataArrival(ByVal bytesTotal As Integer) Handles tcpsock.DataArrival
 		Dim comStart As Integer
 		Dim commstr As String = ""
 		tcpsock.GetData(commstr)

@@ -594,7 +594,7 @@ Friend Class GameRecordForm
     ''' Fired by TerritoryCalculator after Calc. The winner comes from count and the prisoner
     ''' counts.
     ''' </summary>
-    Private Sub giCalc_calcReady1(ByRef win As Short, ByRef count As Short) Handles giCalc.calcReady
+    Private Sub giCalc_calcReady(ByRef win As Short, ByRef count As Short) Handles giCalc.calcReady
         Dim Awin, Bwin As Short
 
         If win = 0 Then
@@ -618,7 +618,7 @@ Friend Class GameRecordForm
 
     End Sub
 
-    Private Sub giCalc_dameExist1(ByRef ind As Short, ByRef flag As Short) Handles giCalc.dameExist
+    Private Sub giCalc_dameExist(ByRef ind As Short, ByRef flag As Short) Handles giCalc.dameExist
         Dim failXpos, failYpos As Short
 
         ' The index is row * 19 + column, shown 1-based as column-row. Flags 0 and 1 give the same
