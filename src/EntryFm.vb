@@ -455,16 +455,16 @@ ErrorHandler:
 	End Sub
 	
 	Private Sub cmdYoyaku_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdYoyaku.Click
-		Dim STRAA As String
-		Dim STRBB As String
-		Dim ron As String
+		Dim strWorkingDirectory As String
+		Dim strUrl As String
+		Dim strOperation As String
 		Dim Result As Integer
 		If Option1.Checked = False And Option2.Checked = False And Option3.Checked = False Then
-			ron = "Open"
-			STRBB = "http://go-match.example/tiny_cgi/Igo/Igoyoyaku_c.php"
-			STRAA = ""
+			strOperation = "Open"
+			strUrl = "http://go-match.example/tiny_cgi/Igo/Igoyoyaku_c.php"
+			strWorkingDirectory = ""
 			' Only offered while not connected.
-			Result = IgoModule.ShellExecute(Me.Handle.ToInt32, ron, STRBB, vbNullChar, STRAA, 1)
+			Result = IgoModule.ShellExecute(Me.Handle.ToInt32, strOperation, strUrl, vbNullChar, strWorkingDirectory, 1)
 		End If
 	End Sub
 	

@@ -382,7 +382,7 @@ Friend Class GameRecordForm
         Dim openstr As String = "Open"
         Dim targetstr As String = "Indexpage.htm"
         Dim helpstr As String = My.Application.Info.DirectoryPath & "\Help"
-        Dim A As Integer = ShellExecute(Me.Handle.ToInt32, openstr, targetstr, vbNullChar, helpstr, 1)
+        Dim result As Integer = ShellExecute(Me.Handle.ToInt32, openstr, targetstr, vbNullChar, helpstr, 1)
 
 
     End Sub

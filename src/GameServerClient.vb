@@ -20,7 +20,7 @@ Public Class GameServerClient
 
     Public Sub Connect(ByVal servername As String, ByVal port As Int16)
 
-        Dim e As Socket = Nothing
+        Dim tempSocket As Socket = Nothing
 
         Try
             Dim he As IPHostEntry = Nothing
@@ -34,21 +34,21 @@ Public Class GameServerClient
                 Dim ep As New IPEndPoint(address, port)
                 ' The first address that accepts the connection is kept, and Connected is
                 ' raised before returning.
-                e = New Socket(ep.AddressFamily, SocketType.Stream, ProtocolType.Tcp)
+                tempSocket = New Socket(ep.AddressFamily, SocketType.Stream, ProtocolType.Tcp)
                 ' Connect the socket to the server. A refusal moves on to the next address; the last
                 ' address's failure is reported below.
                 Try
-                    e.Connect(ep)
+                    tempSocket.Connect(ep)
                 Catch er As SocketException When address IsNot he.AddressList(he.AddressList.Length - 1)
-                    e.Close()
+                    tempSocket.Close()
                     Continue For
                 End Try
-                If e.Connected Then
+                If tempSocket.Connected Then
                     ' The previous request's connection is closed before it is replaced.
                     If sock IsNot Nothing Then
                         sock.Close()
                     End If
-                    sock = e
+                    sock = tempSocket
                     RemoteHost = servername
                     svrName = RemoteHost
                     RemotePort = port
@@ -58,8 +58,8 @@ Public Class GameServerClient
             Next
         Catch er As SocketException
             ' Inform the user that a socket exception has occurred.
-            If e IsNot Nothing Then
-                e.Close()
+            If tempSocket IsNot Nothing Then
+                tempSocket.Close()
             End If
             ' Connection failures are reported only through Err and are never thrown to the
             ' caller.
@@ -84,9 +84,9 @@ Public Class GameServerClient
     
         Try
             ' Both the request and the reply use Shift-JIS.
-            Dim ascii As Encoding = Encoding.GetEncoding("shift_jis")
+            Dim shiftJis As Encoding = Encoding.GetEncoding("shift_jis")
             ' Encode the data string into a byte array.
-            Dim msg As [Byte]() = ascii.GetBytes(sdata)
+            Dim msg As [Byte]() = shiftJis.GetBytes(sdata)
 
             ' Nothing is sent unless a connection exists.
             If sock Is Nothing Then
@@ -109,7 +109,7 @@ Public Class GameServerClient
             ' Zero bytes means the peer closed the connection; rdata then keeps the previous
             ' reply and no event is raised.
             If nbyte > 0 Then
-                rdata = ascii.GetString(bytes, 0, nbyte)
+                rdata = shiftJis.GetString(bytes, 0, nbyte)
                 RaiseEvent DataArrival(nbyte)
             End If
         Catch er As Sockets.SocketException

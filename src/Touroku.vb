@@ -225,12 +225,12 @@ Friend Class Touroku
 	
 	
 	Public Sub HDisp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HDisp.Click
-		Dim Msg As Integer
-		Dim FN, FN1, FN2 As String
-		FN1 = "Open"
-		FN2 = "Indexpage.htm"
-		FN = My.Application.Info.DirectoryPath & "\Help"
-		Msg = ShellExecute(Me.Handle.ToInt32, FN1, FN2, vbNullChar, FN, 1)
+		Dim lngReturn As Integer
+		Dim strPath, strCmd, strFile As String
+		strCmd = "Open"
+		strFile = "Indexpage.htm"
+		strPath = My.Application.Info.DirectoryPath & "\Help"
+		lngReturn = ShellExecute(Me.Handle.ToInt32, strCmd, strFile, vbNullChar, strPath, 1)
 	End Sub
 	
 	Private Sub Kifulist_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles KifuList.SelectedIndexChanged
