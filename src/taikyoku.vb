@@ -54,9 +54,9 @@ Friend Class Taikyoku
 
         Ists(Index) = 17
 
-        StoneX(MoveStep) = CShort(Index Mod 19 + 1 + 76)
+        StoneX(MoveStep) = Index Mod 19 + 1 + 76
 
-        StoneY(MoveStep) = CShort(Index \ 19 + 1)
+        StoneY(MoveStep) = Index \ 19 + 1
 
         toriC.Adds(Index, 0, 0)
 
@@ -77,8 +77,8 @@ Friend Class Taikyoku
             Image1(Index).Image = gimage(Index)
             Image1(Index).SizeMode = Windows.Forms.PictureBoxSizeMode.CenterImage
             StoneY(MoveStep) = Index \ 19 + 1
-            If Ists(Index) = 18 Or Ists(Index) = 20 Then StoneX(MoveStep) = CShort(Index Mod 19 + 1 + 57) Else StoneX(MoveStep) = CShort(Index Mod 19 + 1 + 38)
-            MoveStep = CShort(MoveStep + 1)
+            If Ists(Index) = 18 Or Ists(Index) = 20 Then StoneX(MoveStep) = Index Mod 19 + 1 + 57 Else StoneX(MoveStep) = Index Mod 19 + 1 + 38
+            MoveStep = MoveStep + 1
 
             If (Ists(Index) = 18 Or Ists(Index) = 20) And (f5Status = False Or f5Op2Status = True) Then
                 Text3.Text = Val(Text3.Text) + 1
@@ -145,7 +145,7 @@ Friend Class Taikyoku
 
         StoneX(MoveStep) = Xp
         StoneY(MoveStep) = Yp
-		Xs1 = CShort((StoneX(MoveStep) - 1) Mod 19 + 1) '縦ライン計算
+		Xs1 = (StoneX(MoveStep) - 1) Mod 19 + 1 '縦ライン計算
 		'打石処理
         If f5Status = True Then
             If StoneX(MoveStep) < 39 Then
@@ -155,43 +155,43 @@ Friend Class Taikyoku
         End If
         If StoneX(MoveStep) < 20 Or (MoveStep = 1 And StoneX(MoveStep) < 39 + 38 + 19) Then
             If f5Status = True Then
-                Image1(CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)).Image = Image4.Image
-                Image1(CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
+                Image1((StoneY(MoveStep) - 1) * 19 + Xs1 - 1).Image = Image4.Image
+                Image1((StoneY(MoveStep) - 1) * 19 + Xs1 - 1).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                 Ists((StoneY(MoveStep) - 1) * 19 + Xs1 - 1) = 19
                 Ists((StoneY(MoveStep) - 1) * 19 + Xs1 - 1) = 19
-                rpreIndex = CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)
+                rpreIndex = (StoneY(MoveStep) - 1) * 19 + Xs1 - 1
                 If MoveCount > 2 Then
                     Image1(spreIndex).Image = Image3.Image
                     Image1(spreIndex).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                     Ists(spreIndex) = 18
                 End If
             Else
-                Image1(CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)).Image = Image2.Image
-                Image1(CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
+                Image1((StoneY(MoveStep) - 1) * 19 + Xs1 - 1).Image = Image2.Image
+                Image1((StoneY(MoveStep) - 1) * 19 + Xs1 - 1).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                 Ists((StoneY(MoveStep) - 1) * 19 + Xs1 - 1) = 17
             End If
         ElseIf StoneX(MoveStep) < 39 Or (MoveStep = 1 And StoneX(MoveStep) < 39 + 38 + 38) Then
             If f5Status = True Then
-                Image1(CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)).Image = Image5.Image
-                Image1(CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
+                Image1((StoneY(MoveStep) - 1) * 19 + Xs1 - 1).Image = Image5.Image
+                Image1((StoneY(MoveStep) - 1) * 19 + Xs1 - 1).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                 Ists((StoneY(MoveStep) - 1) * 19 + Xs1 - 1) = 20
-                rpreIndex = CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)
+                rpreIndex = (StoneY(MoveStep) - 1) * 19 + Xs1 - 1
                 If MoveCount > 2 Then
                     Image1(spreIndex).Image = Image2.Image
                     Image1(spreIndex).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                     Ists(spreIndex) = 17
                 End If
             Else
-                Image1(CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)).Image = Image3.Image
-                Image1(CShort((StoneY(MoveStep) - 1) * 19 + Xs1 - 1)).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
+                Image1((StoneY(MoveStep) - 1) * 19 + Xs1 - 1).Image = Image3.Image
+                Image1((StoneY(MoveStep) - 1) * 19 + Xs1 - 1).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                 Ists((StoneY(MoveStep) - 1) * 19 + Xs1 - 1) = 18
             End If
         Else
             If StoneX(MoveStep) > 38 And StoneX(MoveStep) < 39 + 38 Then
                 If StoneX(MoveStep) < 39 + 19 Then
-                    CellNo = CShort((StoneY(MoveStep) - 1) * 19 + StoneX(MoveStep) - 1 - 38)
+                    CellNo = (StoneY(MoveStep) - 1) * 19 + StoneX(MoveStep) - 1 - 38
                 Else
-                    CellNo = CShort((StoneY(MoveStep) - 1) * 19 + StoneX(MoveStep) - 1 - 57)
+                    CellNo = (StoneY(MoveStep) - 1) * 19 + StoneX(MoveStep) - 1 - 57
                 End If
                 Call Toru(CellNo)
             End If
@@ -199,7 +199,7 @@ Friend Class Taikyoku
         If f5Status = True Then
 			Text4.Text = "打石 X:" & Xs1 & "  Y:" & StoneY(MoveStep) & vbCrLf & "あなたの手番です。"
 			Teban = True
-			MoveStep = CShort(MoveStep + 1)
+			MoveStep = MoveStep + 1
             Dim result As Long
             Dim filename As String
             filename = My.Application.Info.DirectoryPath & "\Ishi.wav"
@@ -212,7 +212,7 @@ Friend Class Taikyoku
                     Text5.Text = "残り" & vbCrLf & CStr(MyTime) & "秒"
                 End If
             End If
-            Index = CShort((Yp - 1) * 19 + (Xp - 1) Mod 19)
+            Index = (Yp - 1) * 19 + (Xp - 1) Mod 19
             If Ists(Index) = 18 Or Ists(Index) = 20 Then indexPre = 1 Else indexPre = 0
             toriC.Adds(Index, indexPre, 0)
 
@@ -265,12 +265,12 @@ Friend Class Taikyoku
             End If
 
             If indexPre = True Then
-				MoveStep = CShort(MoveStep + 1)
+				MoveStep = MoveStep + 1
 				MoveCount = MoveCount + 1
                 Text1.Text = MoveCount
 
-                StoneX(MoveStep - 1) = CShort(StoneX(MoveStep - 1) + Index Mod 19 + 1)
-				StoneY(MoveStep - 1) = CShort(Index \ 19 + 1)
+                StoneX(MoveStep - 1) = StoneX(MoveStep - 1) + Index Mod 19 + 1
+				StoneY(MoveStep - 1) = Index \ 19 + 1
 				Xt = StoneX(MoveStep - 1)
 				Yt = StoneY(MoveStep - 1)
 				Call Transmitt(MoveStep, Xt, Yt)
@@ -290,11 +290,10 @@ Friend Class Taikyoku
 
         End If
 
-        Dim Index0, stonePre As Short
-        Index0 = Index
+        Dim stonePre As Short
 
         If Ists(Index) = 18 Or Ists(Index) = 20 Then stonePre = 1 Else stonePre = 0
-        If f5_op = True And indexPre = True Then toriC.Adds(Index0, stonePre, 0)
+        If f5_op = True And indexPre = True Then toriC.Adds(Index, stonePre, 0)
 
         Utsu = True
     End Function
@@ -473,8 +472,8 @@ Friend Class Taikyoku
                     Image1(0).Visible = True
                     Image1(0).AllowDrop = True
                 Else
-                    Image1.Load(CShort(i * 19 + j))
-                    Image1(i * 19 + j).Image = gimage(CShort(i * 19 + j))
+                    Image1.Load(i * 19 + j)
+                    Image1(i * 19 + j).Image = gimage(i * 19 + j)
                     Image1(i * 19 + j).SizeMode = Windows.Forms.PictureBoxSizeMode.CenterImage
                     With Image1(i * 19 + j)
                         .Left = CInt(1 + wx * j)
@@ -590,11 +589,11 @@ Friend Class Taikyoku
         If Kuroban = True Then
             Label3.Text = FigtAf
             Label4.Text = FigtBf
-            Label3.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 255, 0))
+            Label3.BackColor = System.Drawing.Color.Lime
         Else
             Label4.Text = FigtAf
             Label3.Text = FigtBf
-            Label4.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 255, 0))
+            Label4.BackColor = System.Drawing.Color.Lime
         End If
 
         If Senban = True Then
@@ -769,7 +768,7 @@ Friend Class Taikyoku
         Dim mgt As Short
 
         If win = 0 Then
-            mgt = CShort(count + CShort(Text3.Text) - CShort(Text2.Text))
+            mgt = count + CShort(Text3.Text) - CShort(Text2.Text)
             If mgt > 0 Then
                 Text4.Text = "黒　" & mgt & "目勝ち"
                 List1.SelectedIndex = 5
@@ -780,7 +779,7 @@ Friend Class Taikyoku
                 Text6.Text = CStr(mgt)
             End If
         Else
-            mgt = CShort(count + CShort(Text2.Text) - CShort(Text3.Text))
+            mgt = count + CShort(Text2.Text) - CShort(Text3.Text)
             If mgt >= 0 Then
                 Text4.Text = "白　" & mgt & "目勝ち"
                 List1.SelectedIndex = 6
@@ -868,13 +867,13 @@ Friend Class Taikyoku
                             Image1(index).Image = Image2.Image
                             Image1(index).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                             Ists(index) = 17
-                            MoveCount = CShort(MoveCount + 1)
+                            MoveCount = MoveCount + 1
                             ChngeStat = True
                         Else
                             Image1(index).Image = Image3.Image
                             Image1(index).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                             Ists(index) = 18
-                            MoveCount = CShort(MoveCount + 1)
+                            MoveCount = MoveCount + 1
                         End If
 
                     Else
@@ -883,12 +882,12 @@ Friend Class Taikyoku
                             Image1(index).Image = Image3.Image
                             Image1(index).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                             Ists(index) = 18
-                            MoveCount = CShort(MoveCount + 1)
+                            MoveCount = MoveCount + 1
                         Else
                             Image1(index).Image = Image2.Image
                             Image1(index).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
                             Ists(index) = 17
-                            MoveCount = CShort(MoveCount + 1)
+                            MoveCount = MoveCount + 1
                             ChngeStat = True
                         End If
 
@@ -920,7 +919,7 @@ Friend Class Taikyoku
                 If ChngeStat = True Then
                     StoneX(MoveStep) = 0
                 Else
-                    StoneX(MoveStep) = CShort(19)
+                    StoneX(MoveStep) = 19
                 End If
 
                 StoneX(MoveStep) = StoneX(MoveStep) + index Mod 19 + 1
@@ -966,7 +965,7 @@ Friend Class Taikyoku
                 Image1(index).Image = CType(e.Data.GetData(System.Windows.Forms.DataFormats.Bitmap), Image)
                 Ists(index) = Ists(IndexP)
                 Image1(index).SizeMode = Windows.Forms.PictureBoxSizeMode.StretchImage
-                If Ists(IndexP) = 17 Or Ists(IndexP) = 19 Then StoneX(MoveStep) = 0 Else StoneX(MoveStep) = CShort(19)
+                If Ists(IndexP) = 17 Or Ists(IndexP) = 19 Then StoneX(MoveStep) = 0 Else StoneX(MoveStep) = 19
                 StoneX(MoveStep) = StoneX(MoveStep) + index Mod 19 + 1
                 StoneY(MoveStep) = index \ 19 + 1
                 iX2 = StoneX(MoveStep)
@@ -1095,7 +1094,7 @@ Friend Class Taikyoku
         End If
         If TimeMode1 = True And nxtmcnt = 0 Then
             MyTime = MyTime - 1
-            nxtmcnt = CShort(nxtmcnt + 1)
+            nxtmcnt = nxtmcnt + 1
             Text5.Text = "残り" & vbCrLf & CStr(MyTime) & "分"
             If MyTime = 0 Then
                 TimeMode1 = False
@@ -1106,7 +1105,7 @@ Friend Class Taikyoku
                 Beep()
             End If
         Else
-            nxtmcnt = CShort(nxtmcnt + 1)
+            nxtmcnt = nxtmcnt + 1
             If nxtmcnt > 1 Then nxtmcnt = 0
             If TimeMode2 = True Then
                 MyTime = MyTime - 1
@@ -1321,7 +1320,7 @@ Friend Class Taikyoku
         Dim mgt As Short
 
         If win = 0 Then
-            mgt = CShort(count + CShort(Text3.Text) - CShort(Text2.Text))
+            mgt = count + CShort(Text3.Text) - CShort(Text2.Text)
             If mgt > 0 Then
                 Text4.Text = "黒　" & mgt & "目勝ち"
                 List1.SelectedIndex = 5
@@ -1332,7 +1331,7 @@ Friend Class Taikyoku
                 Text6.Text = CStr(-mgt)
             End If
         Else
-            mgt = CShort(count + CShort(Text2.Text) - CShort(Text3.Text))
+            mgt = count + CShort(Text2.Text) - CShort(Text3.Text)
             If mgt >= 0 Then
                 Text4.Text = "白　" & mgt & "目勝ち"
                 List1.SelectedIndex = 6
