@@ -75,8 +75,8 @@ Friend Class Igoclub
 
            If Echeckreturn = 1 Then
                Ret = MsgBox(strMessage & vbCrLf & "ESTARTアプリをこのコンピュータにインストールします。よろしいですか", MsgBoxStyle.OkCancel)
-               ' 1 is the OK button; Cancel skips the install.
-               If Ret = 1 Then
+               ' Cancel skips the install.
+               If Ret = vbOK Then
                    strCom = "Open"
                    strSPath = "ESTARTsetup.exe"
                    ParamX = My.Application.Info.DirectoryPath()

@@ -316,8 +316,7 @@ Friend Class Kifunyuryoku
         ' MoveStep grows with every entered step in every mode.
         If MoveStep > 1 Then
             msgR = MsgBox("入力譜面データは消去されます。よろしいですか。", MsgBoxStyle.OkCancel, "確認")
-            ' 2 is the Cancel result.
-            If msgR = 2 Then Exit Sub
+            If msgR = vbCancel Then Exit Sub
         End If
         toriC = Nothing
 

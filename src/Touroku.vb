@@ -249,7 +249,7 @@ Friend Class Touroku
 		If moji = 0 Then
 			Text1.Text = ""
 			moji = 1
-		ElseIf KeyAscii = 13 Or KeyAscii = 9 Then
+		ElseIf KeyAscii = Keys.Return Or KeyAscii = Keys.Tab Then
 			Hunamef = Mid(Text1.Text, 1, 7)
 			k = Len(Hunamef)
 			' A title shorter than 7 characters gets 7 - k spaces, so 4 characters become 7.
@@ -276,7 +276,7 @@ Friend Class Touroku
 		If moji = 0 Then
 			Text2.Text = ""
 			moji = 1
-		ElseIf KeyAscii = 13 Or KeyAscii = 9 Then
+		ElseIf KeyAscii = Keys.Return Or KeyAscii = Keys.Tab Then
 			FigtAf = Mid(Text2.Text, 1, 8)
 			k = Len(FigtAf)
 			If k < 8 Then
@@ -301,7 +301,7 @@ Friend Class Touroku
 		If moji = 0 Then
 			Text3.Text = ""
 			moji = 1
-		ElseIf KeyAscii = 13 Or KeyAscii = 9 Then
+		ElseIf KeyAscii = Keys.Return Or KeyAscii = Keys.Tab Then
 			FigtBf = Mid(Text3.Text, 1, 8)
 			k = Len(FigtBf)
 			If k < 8 Then
@@ -326,7 +326,7 @@ Friend Class Touroku
 		If moji = 0 Then
 			Text4.Text = ""
 			moji = 1
-		ElseIf KeyAscii = 13 Or KeyAscii = 9 Then
+		ElseIf KeyAscii = Keys.Return Or KeyAscii = Keys.Tab Then
 			Command1.Focus()
 			moji = 0
 		End If
