@@ -32,7 +32,6 @@ Friend Class EntryFm
 	Private DclTalent As String
 	Private DclHdy As String
 	Private strBufA As String
-	Private strBufB As String
 	Private L_FigtAf As String
 	Private L_FigtBf As String
 	Private CNT As Short
@@ -48,7 +47,7 @@ Friend Class EntryFm
 	Public Sub Datarecieve(ByRef strBuf As String)
 		Dim hdy, hdyOp, point, p, K As Short
 		Dim n As Integer
-		Dim Fht1, Fht2, Srv As String
+		Dim Fht2, Srv As String
 		Dim Fht(49) As String
 		
 		'' コマンドとVerを分離
@@ -71,8 +70,7 @@ Friend Class EntryFm
 						ReDim Preserve Fht(p + 49)
 					End If
 					If K > 0 Then
-						strBufB = VB.Left(strBufA, K - 1)
-						Fht(p) = strBufB
+						Fht(p) = VB.Left(strBufA, K - 1)
 						p = p + 1
 					Else
 						Fht(p) = strBufA
@@ -97,12 +95,11 @@ Friend Class EntryFm
 					'' 申請者が確定し、譲碁せずなら条件決定へ
 					K = InStr(strBufA, " ")
 					HisName = VB.Left(strBufA, K - 1)
-					Fht1 = HisName
 					Fht2 = Mid(strBufA, K + 1)
 					L_FigtBf = HisName
-					lstLog.Items.Add("R:相手　" & Fht1 & " " & Fht2)
+					lstLog.Items.Add("R:相手　" & HisName & " " & Fht2)
 					lstLog.SelectedIndex = lstLog.Items.Count - 1
-					txtYrname.Text = Fht1
+					txtYrname.Text = HisName
 					txtYrrank.Text = Fht2
 					Option2.Checked = False
 					Option2.Enabled = False
@@ -438,7 +435,7 @@ ErrorHandler:
 			
 		ElseIf CHNGE4 Then 
 			' The list item at the last selected index is sent, not the typed text.
-			tmp = VB6.GetItemString(txtComment, CInt(cmtIndex))
+			tmp = VB6.GetItemString(txtComment, cmtIndex)
 			' ﾒｯｾｰｼﾞ送信
 			tcpconnectAction(IgoModule.svrName, 80)
 			tcpsock.SendData("GET " & IgoModule.URL & "?CMD=M0" & IgoModule.myID & ":" & IgoModule.hisID & ":" & tmp & vbCrLf)
@@ -477,10 +474,8 @@ ErrorHandler:
 	End Sub
 	
 	Private Sub Dcl_Talent_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Dcl_Talent.SelectedIndexChanged
-		Dim tmp As Object
 		CHNGE2 = True
-		tmp = Dcl_Talent.SelectedItem
-		DclTalent = tmp.ToString
+		DclTalent = Dcl_Talent.SelectedItem.ToString
 	End Sub
 	
 	Private Sub Entry_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Entry.Click
@@ -551,8 +546,6 @@ ErrorHandler:
 	''                Form Start   Form-Load METHOD
 	''****************************************************************
 	Private Sub EntryFm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim svrCmd, svrHandy, svrDclH As Boolean
-		Dim workNum As String
 		''
 		'' * Common Module Variable *********************
 		connect = False
@@ -578,7 +571,6 @@ ErrorHandler:
 		cmdStart.Enabled = False
 		Entry.Enabled = False
 		FightPerson.Enabled = False
-		workNum = ""
 		Option1.Enabled = False
 		Option2.Enabled = False
 		Option3.Enabled = False
@@ -631,9 +623,6 @@ ErrorHandler:
 		''対局中のオレの名前
 		L_FigtBf = "HisName"
 		''対局中のオポンの名前
-		svrCmd = False
-		svrHandy = False
-		svrDclH = False
 		ToolStripStatusLabel1.Text = "Ready"
 		tcpsock = New GameServerClient
 	End Sub

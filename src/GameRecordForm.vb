@@ -25,14 +25,11 @@ Friend Class GameRecordForm
 	Private WithEvents giCalc As TerritoryCalculator
 	
 	Private Sub IshHyouzi(ByVal Xs As Short, ByVal Ys As Short)
-        Dim word As Long
-
         Label4.Text = "X: " & Xs & "  Y: " & Ys
 
     End Sub
 	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
 		Dim newXpos As Short
-		Dim j As Short
 		If KifuCase > 1 Then
 			checkS = True
 		End If
@@ -115,7 +112,6 @@ Friend Class GameRecordForm
                         Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).SizeMode = PictureBoxSizeMode.StretchImage
                         Image1((StoneY(MoveStep) - 1) * 19 + newXpos - 1).Visible = True
                     End If
-                    j = StoneY(MoveStep)
                     If MoveStep > Smax Then Exit Sub
                 End If
                 MoveStep = MoveStep + 1

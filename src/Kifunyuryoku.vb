@@ -39,8 +39,7 @@ Friend Class Kifunyuryoku
     End Sub
 
     Private Sub Kifunyuryoku_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim asyoki, i, j As Short
-        Dim wstr As New System.Windows.Forms.Label
+        Dim i, j As Short
         Dim wsptx, wspty As Single
         For i = 0 To 360
             Ists(i) = 0
@@ -56,7 +55,6 @@ Friend Class Kifunyuryoku
         For i = 0 To 18
             For j = 0 To 18
                 If i = 0 And j = 0 Then
-                    asyoki = 0
                     Image1.Item(0).Image = Image11.Image
                     Ists(0) = 0
                     Image1.Item(0).SizeMode = PictureBoxSizeMode.CenterImage
@@ -88,8 +86,7 @@ Friend Class Kifunyuryoku
 
         Select Case KifuCase
             Case 1
-                Dim titlestr As String = New String("囲碁対局－棋譜入力")
-                Me.Text = titlestr
+                Me.Text = "囲碁対局－棋譜入力"
                 ' Game records start in alternating mode with black first. The other two cases
                 ' start in black-only mode, whose handler also sets black first.
                 Option1.Checked = True
@@ -98,12 +95,10 @@ Friend Class Kifunyuryoku
                 Kurosen = True
                 Sirosen = False
             Case 2
-                Dim titlestr As String = New String("定石－棋譜入力")
-                Me.Text = titlestr
+                Me.Text = "定石－棋譜入力"
                 Option2.Checked = True
             Case 3
-                Dim titlestr As String = New String("詰碁－棋譜入力")
-                Me.Text = titlestr
+                Me.Text = "詰碁－棋譜入力"
                 Option2.Checked = True
         End Select
 
@@ -138,8 +133,8 @@ Friend Class Kifunyuryoku
         WPanel.FillRectangle(SBrush, 0, 0, 321, 341)
         SPen = New Pen(Color.Black)
 
-        sptx = CSng(17)
-        spty = CSng(18)
+        sptx = 17
+        spty = 18
         For j = 0 To 18
             ' Lines run through cell centres. Row j is at y = 9 + 18j + 1, so the first is at 10
             ' and the last at 334.
@@ -189,7 +184,6 @@ Friend Class Kifunyuryoku
         Dim Index As Short = Image1.GetIndex(eventSender)
         Dim WColor, flagi As Short
         Dim FlagA As Short
-        Dim adharr As Short
 
 
         If MoveStep = 500 Then
@@ -260,23 +254,21 @@ Friend Class Kifunyuryoku
             flagi = 0
         End If
         If Ists(Index) = 20 Or Ists(Index) = 18 Then WColor = 1 Else WColor = 0
-        adharr = Index
 
         Image1.Item(Index).SizeMode = PictureBoxSizeMode.StretchImage
 
         ' GoBoard may raise getReady with the number of captured stones, which toriC_getReady
         ' takes off one by one through tori.
-        toriC.Adds(adharr, WColor, 0)
+        toriC.Adds(Index, WColor, 0)
 
 
     End Sub
     'ダブルクリックイベント
     Private Sub Image1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Image1.DoubleClick
-        Dim flagi, Index As Short
+        Dim Index As Short
         Index = Image1.GetIndex(eventSender)
 
-        flagi = Index '変数整理
-        tori(flagi)
+        tori(Index)
     End Sub
 
     '取石処理
@@ -368,7 +360,7 @@ Friend Class Kifunyuryoku
     End Sub
     '訂正ボタン
     Private Sub Teisei_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Teisei.Click
-        Dim PX, PXo, Ul, val1, val2 As Short
+        Dim PX As Short
         If MoveStep > 1 Then
             '取石の場合
             ' (StoneX - 1) Mod 76 + 1 drops the single-colour 76 and keeps 76 itself, a white
