@@ -15,7 +15,7 @@ Friend Class Kifunyuryoku
     End Sub
 
     Private Sub SaveData()
-        Dim WCHAR, BCHAR As String
+        Dim xhex, yhex As String
 
         KifuRec = ""
 
@@ -23,15 +23,15 @@ Friend Class Kifunyuryoku
             ' Each step is written as two hex digits for StoneX and two for StoneY. The largest
             ' StoneX, 57 + 19 + 76 = 152, still fits in two digits. Example: black at column 4,
             ' row 16 gives "0410".
-            WCHAR = Strings.Right(Hex(StoneX(i)), 2)
-            If Len(WCHAR) = 1 Then
-                WCHAR = "0" & WCHAR
+            xhex = Strings.Right(Hex(StoneX(i)), 2)
+            If Len(xhex) = 1 Then
+                xhex = "0" & xhex
             End If
-            BCHAR = Strings.Right(Hex(StoneY(i)), 2)
-            If Len(BCHAR) = 1 Then
-                BCHAR = "0" & BCHAR
+            yhex = Strings.Right(Hex(StoneY(i)), 2)
+            If Len(yhex) = 1 Then
+                yhex = "0" & yhex
             End If
-            KifuRec = KifuRec & WCHAR & BCHAR
+            KifuRec = KifuRec & xhex & yhex
         Next
         ' "FFFF" ends the record; with no steps the record is only this marker.
         KifuRec = KifuRec & "FFFF"

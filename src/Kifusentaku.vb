@@ -13,7 +13,7 @@ Friend Class Kifusentaku
 	Dim kifuhyo As GameRecordForm
 	
 	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-		Dim LangA As Short
+		Dim FileNum As Short
 		Dim h As Short
 		
 		Dim WKifu As String
@@ -46,12 +46,12 @@ Friend Class Kifusentaku
 		FigtAf = Mid(VB6.GetItemString(KifuList, h), 9, 8)
 		FigtBf = Mid(VB6.GetItemString(KifuList, h), 19, 8)
 		
-		LangA = FreeFile
-		FileOpen(LangA, FN & FileName2, OpenMode.Random, , , Len(WKifu))
+		FileNum = FreeFile
+		FileOpen(FileNum, FN & FileName2, OpenMode.Random, , , Len(WKifu))
 		' KifuNo is filled in the same order as the list items, so the list index picks the
 		' matching record number.
-		FileGet(LangA, WKifu, CInt(KifuNo(h)), True)
-		FileClose(LangA)
+		FileGet(FileNum, WKifu, CInt(KifuNo(h)), True)
+		FileClose(FileNum)
 		
 		Do While Mid(WKifu, 1, 1) = " "
 			WKifu = Mid(WKifu, 2)

@@ -69,7 +69,7 @@ Friend Class Touroku
 	
 	Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
 		
-		Dim KifNo As Long
+		Dim FileNum As Long
 		Dim KD2 As String
 		Dim FN3 As String
 		Dim KD1, KifuRec2 As String
@@ -99,16 +99,16 @@ Friend Class Touroku
 			KifuComment = Mid(KD1, 1, 42)
 		End If
 		KD2 = KifuRec & KifuComment
-		KifNo = FreeFile
+		FileNum = FreeFile
 		' FileName2 gets the folder prefix only here, while FileName1 already got it on load.
 		FileName2 = FN & FileName2
-		FileOpen(KifNo, FileName2, OpenMode.Random,  , , 2090)
+		FileOpen(FileNum, FileName2, OpenMode.Random,  , , 2090)
 		' KifuNum is the 1-based record number, and a fixed-length string is written without a
 		' length prefix.
-		FilePut(KifNo, KD2, KifuNum, True)
-		FileClose(KifNo)
-		KifNo = FreeFile
-		FileOpen(KifNo, FileName1, OpenMode.Output)
+		FilePut(FileNum, KD2, KifuNum, True)
+		FileClose(FileNum)
+		FileNum = FreeFile
+		FileOpen(FileNum, FileName1, OpenMode.Output)
 		
 		For i = 0 To KifuList.Items.Count - 1
 			' Columns 1-7, 9-16 and 19-26 match a 7-character title, a space, 8 characters, the
@@ -117,9 +117,9 @@ Friend Class Touroku
 			FigtAf = Mid(VB6.GetItemString(KifuList, i), 9, 8)
 			FigtBf = Mid(VB6.GetItemString(KifuList, i), 19, 8)
 			' Writes the four fields in the order Touroku_Load reads them back with Input.
-			WriteLine(KifNo, KifuNo(i), Hunamef, FigtAf, FigtBf)
+			WriteLine(FileNum, KifuNo(i), Hunamef, FigtAf, FigtBf)
 		Next 
-		FileClose(KifNo)
+		FileClose(FileNum)
 		If IsWaiting = False Then
 			Kifunyuryoku.Show()
 			Me.Close()
